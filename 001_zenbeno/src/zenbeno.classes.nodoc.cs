@@ -1,0 +1,444 @@
+namespace zenbeno
+{
+    using System;
+    using System.Collections;
+    using System.Runtime.CompilerServices;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// InterfaceType 2 is dispatch-only, so every call is made through IDispatch by DispId rather
+    /// than by vtable slot. Member order here has no effect, but each DispId must match the type
+    /// library exactly or the call reaches the wrong member or fails at run time.
+    /// </summary>
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("6C1E4C37-F46E-11D1-A8E2-00A0C9A528DB")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICmdBar
+    {
+        /// <summary>
+        /// PreserveSig with InternalCall means the runtime supplies the body. Nothing may be added
+        /// to these method declarations.
+        /// </summary>
+        [DispId(10)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Delete();
+
+        /// <summary>
+        /// Optional object parameters marshal as VARIANT. When a C# caller leaves one out,
+        /// Type.Missing is passed, which the server sees as an omitted argument, not as null.
+        /// </summary>
+        [DispId(11)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void ShowPopup([Optional] [MarshalAs(UnmanagedType.Struct)] object x, [Optional] [MarshalAs(UnmanagedType.Struct)] object y);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("212A4F74-FEB1-11D1-A8E6-00A0C9A528DB")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICmdBarButton
+    {
+        [DispId(3)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void PasteFace();
+
+        [DispId(4)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void CopyFace();
+
+        /// <summary>
+        /// DispIds on these Delete and Execute members match the ones on ICmdBarControl and
+        /// ICmdBarPopup. Keep them equal if any one of them changes.
+        /// </summary>
+        [DispId(65547)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Delete();
+
+        [DispId(65548)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Execute();
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("63E3DEA4-FA3C-11D1-A8E3-00A0C9A528DB")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICmdBarControl
+    {
+        [DispId(65547)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Delete();
+
+        [DispId(65548)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Execute();
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("6C1E4C3A-F46E-11D1-A8E2-00A0C9A528DB")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICmdBarControls : IEnumerable
+    {
+        /// <summary>
+        /// DispId -4 is the standard enumerator slot. The custom marshaler wraps the returned
+        /// IEnumVARIANT as an IEnumerator, which is what makes foreach work over this collection.
+        /// The new modifier re-declares IEnumerable.GetEnumerator so the call goes to this dispatch
+        /// member.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (1)))]
+        [DispId(-4)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+
+        /// <summary>
+        /// DispId 0 is the default member. SpecialName makes get__Item a property getter, so the
+        /// Index VARIANT can carry whatever key type the server accepts for this collection.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(0)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        CmdBarControl get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        CmdBarControl Add(BoControlType Type, [Optional] [MarshalAs(UnmanagedType.Struct)] object Id, [Optional] [MarshalAs(UnmanagedType.Struct)] object Before);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("03DC9564-FEF4-11D1-A8E6-00A0C9A528DB")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICmdBarPopup
+    {
+        [DispId(65547)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Delete();
+
+        [DispId(65548)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Execute();
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("6C1E4C34-F46E-11D1-A8E2-00A0C9A528DB")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICmdBars : IEnumerable
+    {
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-4)]
+        [TypeLibFunc(((short) (1)))]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+
+        [DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        CmdBar get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+
+        [DispId(8)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        CmdBar Add([In] [MarshalAs(UnmanagedType.BStr)] string Name, BoBarPosition Position);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("26FF8683-7E78-11D0-AF14-00A0C912DCDC")]
+    [TypeLibType(((short) (4096)))]
+    public interface IColumn
+    {
+        [DispId(5)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void CustomSort([In] [MarshalAs(UnmanagedType.BStr)] string SortOrder);
+
+        [DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.Struct)]
+        object get__Item(int Index);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("26FF8680-7E78-11D0-AF14-00A0C912DCDC")]
+    [TypeLibType(((short) (4096)))]
+    public interface IColumns : IEnumerable
+    {
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (1)))]
+        [DispId(-4)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+
+        [DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        Column get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+    }
+
+    /// <summary>
+    /// TypeLibType 4112 adds the hidden flag to the dispatchable flag (4096). The interface still
+    /// works, but browsers of the type library do not list it.
+    /// </summary>
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("432E0A02-64B9-11D0-8B7A-0000C0FDEBE3")]
+    [TypeLibType(((short) (4112)))]
+    public interface ICommand
+    {
+        /// <summary>
+        /// TypeLibFunc 64 marks the member hidden. This changes only how the member is listed, not
+        /// how it is called.
+        /// </summary>
+        [DispId(7)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (64)))]
+        void Execute();
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("432E0A00-64B9-11D0-8B7A-0000C0FDEBE3")]
+    [TypeLibType(((short) (4112)))]
+    public interface ICommands : IEnumerable
+    {
+        /// <summary>
+        /// TypeLibFunc 1 marks the enumerator restricted, so scripting clients reach it only
+        /// through their own for-each support.
+        /// </summary>
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-4)]
+        [TypeLibFunc(((short) (1)))]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+
+        /// <summary>
+        /// Unlike most collections here, the index is typed int, so string keys are not accepted
+        /// through this getter. Use get_ItemID for lookup by command identifier.
+        /// </summary>
+        [DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [TypeLibFunc(((short) (64)))]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        Command get__Item(int Index);
+
+        [DispId(5)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [TypeLibFunc(((short) (64)))]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        Command get_ItemID(BoCommandID Id);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("CEB6B202-7918-11D0-AF14-00A0C912DCDC")]
+    [TypeLibType(((short) (4096)))]
+    public interface ICondition
+    {
+        [DispId(9)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        string get_OperandType(int Index);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("CEB6B200-7918-11D0-AF14-00A0C912DCDC")]
+    [TypeLibType(((short) (4096)))]
+    public interface IConditions : IEnumerable
+    {
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (1)))]
+        [DispId(-4)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+
+        /// <summary>
+        /// Class and ObjectOrCondition are required BSTRs. Operator, operands and operand types are
+        /// optional VARIANTs, so leaving Operand2 and Operand2Type out passes them as missing.
+        /// </summary>
+        [DispId(5)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        Condition Add([In] [MarshalAs(UnmanagedType.BStr)] string Class, [In] [MarshalAs(UnmanagedType.BStr)] string ObjectOrCondition, [Optional] [MarshalAs(UnmanagedType.Struct)] object Operator, [Optional] [MarshalAs(UnmanagedType.Struct)] object Operand1, [Optional] [MarshalAs(UnmanagedType.Struct)] object Operand1Type, [Optional] [MarshalAs(UnmanagedType.Struct)] object Operand2, [Optional] [MarshalAs(UnmanagedType.Struct)] object Operand2Type);
+
+        /// <summary>
+        /// Remove takes an int position, not a key. Removing an item shifts the positions of the
+        /// items after it, so loops that remove should run from the last index down.
+        /// </summary>
+        [DispId(6)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Remove(int Index);
+
+        [DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        Condition get__Item(int Index);
+    }
+
+    [ComImport]
+    [InterfaceType(((short) (2)))]
+    [Guid("BBCAFDF2-6228-11D0-8B78-0000C0FDEBE3")]
+    [TypeLibType(((short) (4096)))]
+    public interface IDataProvider
+    {
+        [DispId(14)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (64)))]
+        void Activate();
+
+        [DispId(15)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Refresh();
+
+        [DispId(16)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Edit();
+
+        /// <summary>
+        /// FileName is optional. Whether it is needed depends on the conversion type.
+        /// </summary>
+        [DispId(17)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void ConvertTo(BoConvertToType Type, int CubeNb, [Optional] [MarshalAs(UnmanagedType.Struct)] object FileName);
+
+        /// <summary>
+        /// The new modifier hides object.GetType on this interface, so code that holds a
+        /// DataProvider reference gets the provider's type string from this call, not the CLR type.
+        /// Cast to object first when the runtime Type is wanted.
+        /// </summary>
+        [DispId(18)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.BStr)]
+        new string GetType();
+
+        [DispId(19)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Load();
+
+        [DispId(20)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void Unload();
+
+        [DispId(23)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void ExportToRDBMS([MarshalAs(UnmanagedType.BStr)] string ConnectionName, BoConnectionType ConnectionType);
+
+        [DispId(24)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void ChangeUniverse([In][MarshalAs(UnmanagedType.Interface)] Universe newUniverse);
+
+        /// <summary>
+        /// The result comes back as a VARIANT and must be cast by the caller. strDocName is
+        /// optional while strDPUserName is required.
+        /// </summary>
+        [DispId(25)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short)64))]
+        [return: MarshalAs(UnmanagedType.Struct)]
+        object GetXML(
+               [In] [MarshalAs(UnmanagedType.BStr)] string strDPUserName, 
+               [Optional] [MarshalAs(UnmanagedType.Struct)] object strDocName);
+
+        /// <summary>
+        /// Of all the members here, only SetSource returns bool. The return value is the only
+        /// success signal this declaration exposes, so callers should check it.
+        /// </summary>
+        [DispId(29)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short)64))]
+        bool SetSource(
+               int key, 
+               [In] [MarshalAs(UnmanagedType.BStr)] string newSourceName, 
+               int newSourceID, 
+               int newDomainID);
+    }
+
+    [ComImport]
+    [TypeLibType(((short) (4096)))]
+    [Guid("BBCAFDF0-6228-11D0-8B78-0000C0FDEBE3")]
+    [InterfaceType(((short) (2)))]
+    public interface IDataProviders : IEnumerable
+    {
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (1)))]
+        [DispId(-4)]
+        [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
+        new IEnumerator GetEnumerator();
+
+        /// <summary>
+        /// Both AddQueryTechnique and AddQueryTechniqueEx take a required universe name and an
+        /// optional folder VARIANT, but they have separate DispIds. They must stay distinct
+        /// members.
+        /// </summary>
+        [DispId(4)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        DataProvider AddQueryTechnique([MarshalAs(UnmanagedType.BStr)][In]			 string UniverseName, 
+                  [Optional][MarshalAs(UnmanagedType.Struct)] [In]			 object UniverseEnterpriseFolder);
+
+        /// <summary>
+        /// The In attribute on a VARIANT index means the value is passed only to the server, and
+        /// changes made to it on that side are not copied back.
+        /// </summary>
+        [DispId(0)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [SpecialName()]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        DataProvider get__Item([MarshalAs(UnmanagedType.Struct)][In]			 object Index);
+
+        [DispId(6)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        DataProvider AddDPVBA([MarshalAs(UnmanagedType.BStr)][In]			 string procName);
+
+        [DispId(7)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [TypeLibFunc(((short) (64)))]
+        [return: MarshalAs(UnmanagedType.Struct)]
+        object GetXML([Optional][MarshalAs(UnmanagedType.Struct)][In]			 object strDocName);
+
+        [DispId(8)]
+        [TypeLibFunc(((short) (64)))]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [return: MarshalAs(UnmanagedType.Interface)]
+        DataProvider AddQueryTechniqueEx([MarshalAs(UnmanagedType.BStr)][In]			 string UniverseName, 
+                  [Optional][MarshalAs(UnmanagedType.Struct)][In]			 object EnterpriseFolderPath);
+    }
+
+    [ComImport]
+    [TypeLibType(((short) (4096)))]
+    [InterfaceType(((short) (2)))]
+    [Guid("45F05AA0-9C79-11D0-AF14-00A0C912DCDC")]
+    public interface IDocAgentOption
+    {
+        /// <summary>
+        /// DispId numbering in this interface starts at 23. The gaps belong to members that are not
+        /// declared here, and the values must not be renumbered to be consecutive.
+        /// </summary>
+        [DispId(23)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        void ResetToDefault();
+
+        /// <summary>
+        /// Send returns an int result rather than raising an error through PreserveSig, so the
+        /// caller must read the returned value.
+        /// </summary>
+        [DispId(24)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        int Send();
+    }
+
+}
