@@ -28,9 +28,10 @@ namespace zenbeno
         /// the host accepts.
         /// </summary>
         [DispId(0)]
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        DocumentVariable get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+        DocumentVariable this[[MarshalAs(UnmanagedType.Struct)] object Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(3)]
+        int Count { [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), DispId(3)] get; }
 
         /// <summary>
         /// The custom marshaler wraps the COM IEnumVARIANT as a .NET IEnumerator; new hides

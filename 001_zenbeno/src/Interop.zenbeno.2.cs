@@ -54,60 +54,6 @@ namespace zenbeno {
     public interface Clipboard : IClipboard {
     }
     
-    /// <summary>
-    /// DefaultMember names "Item", but this interface declares only Execute. Default-member syntax
-    /// from late-bound callers therefore resolves against the COM object itself, not anything
-    /// declared here.
-    /// </summary>
-    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate)]
-    [DefaultMember("Item")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [Guid("432E0A02-64B9-11D0-8B7A-0000C0FDEBE3")]
-    [ComImport()]
-    public interface ICommand {
-        
-        /// <summary>
-        /// Execute takes no arguments and returns nothing. Any COM failure HRESULT comes back as an
-        /// exception at the call site.
-        /// </summary>
-        [DispId(7)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        void Execute();
-    }
-    
-    /// <summary>
-    /// This interface is kept in sync by slot order with CommandsClass. Get__Item, get_ItemID and
-    /// GetEnumerator must stay in this sequence.
-    /// </summary>
-    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate)]
-    [Guid("432E0A04-64B9-11D0-8B7A-0000C0FDEBE3")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [DefaultMember("Item")]
-    [ComVisible(false)]
-    [ComImport()]
-    public interface ICommands : System.Collections.IEnumerable {
-        
-        /// <summary>
-        /// Unlike the object-indexed collections, this one takes only an int. A name or other key
-        /// cannot be passed here.
-        /// </summary>
-        [DispId(0)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        Command get__Item(int Index);
-        
-        /// <summary>
-        /// The lookup key is a BoCommandID value rather than a position, so it is a second way into
-        /// the same collection.
-        /// </summary>
-        [DispId(5)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        Command get_ItemID(BoCommandID Id);
-        
-        [DispId(-4)]
-        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
-        new IEnumerator GetEnumerator();
-    }
-    
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("432E0A03-64B9-11D0-8B7A-0000C0FDEBE3")]
     [ComImport()]
@@ -129,116 +75,12 @@ namespace zenbeno {
     public interface Condition : ICondition {
     }
     
-    /// <summary>
-    /// Conditions is the one collection here with both Add and Remove. Remove takes a positional
-    /// int, so removing items while iterating by position shifts later indexes.
-    /// </summary>
-    [DefaultMember("Item")]
-    [Guid("CEB6B200-7918-11D0-AF14-00A0C912DCDC")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate)]
-    [ComImport()]
-    public interface IConditions : System.Collections.IEnumerable {
-        
-        /// <summary>
-        /// Only Class and ObjectOrCondition are required. An omitted [Optional] object parameter
-        /// reaches COM as Type.Missing, so the callee sees the argument as absent rather than null.
-        /// Passing null explicitly sends an empty VARIANT instead, which is not the same thing.
-        /// </summary>
-        [DispId(5)]
-        Condition Add([MarshalAs(UnmanagedType.BStr)] [In] string Class, [MarshalAs(UnmanagedType.BStr)] [In] string ObjectOrCondition, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Operator, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Operand1, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Operand1Type, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Operand2, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Operand2Type);
-        
-        /// <summary>
-        /// Index is positional. The valid range and base are whatever the COM object enforces; an
-        /// out-of-range value surfaces as a COMException.
-        /// </summary>
-        [DispId(6)]
-        void Remove(int Index);
-        
-        [DispId(0)]
-        Condition get__Item(int Index);
-        
-        [DispId(-4)]
-        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
-        new IEnumerator GetEnumerator();
-    }
-    
     [Guid("CEB6B201-7918-11D0-AF14-00A0C912DCDC")]
     [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ComImport()]
     [CoClass(typeof(ConditionsClass))]
     public interface Conditions : IConditions {
-    }
-    
-    /// <summary>
-    /// IDataProvider is bound by vtable order. Its DispIds are not contiguous (22, 26 to 28 are
-    /// absent), so they must not be used to infer slot positions.
-    /// </summary>
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [Guid("BBCAFDF7-6228-11D0-8B78-0000C0FDEBE3")]
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    [ComImport()]
-    public interface IDataProvider {
-        
-        [DispId(14)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        void Activate();
-        
-        [DispId(15)]
-        void Refresh();
-        
-        [DispId(16)]
-        void Edit();
-        
-        /// <summary>
-        /// FileName is an optional VARIANT. Leaving it out passes Type.Missing, not an empty
-        /// string.
-        /// </summary>
-        [DispId(17)]
-        void ConvertTo(BoConvertToType Type, int CubeNb, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object FileName);
-        
-        /// <summary>
-        /// This "new" hides Object.GetType. On a DataProvider reference, GetType() returns the COM
-        /// string rather than a System.Type. To get the runtime type, cast to object first:
-        /// ((object)dp).GetType().
-        /// </summary>
-        [DispId(18)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        new string GetType();
-        
-        [DispId(19)]
-        void Load();
-        
-        [DispId(20)]
-        void Unload();
-        
-        /// <summary>
-        /// ConnectionName goes over as a BSTR. A null string marshals as a null BSTR rather than an
-        /// empty one.
-        /// </summary>
-        [DispId(23)]
-        void ExportToRDBMS([MarshalAs(UnmanagedType.BStr)] [In] string ConnectionName, BoConnectionType ConnectionType);
-        
-        [DispId(24)]
-        void ChangeUniverse([In] [MarshalAs(UnmanagedType.Interface)] Universe newUniverse);
-        
-        /// <summary>
-        /// The result is a VARIANT, so the caller must check the runtime type of the returned
-        /// object before casting it.
-        /// </summary>
-        [DispId(25)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        [return: MarshalAs(UnmanagedType.Struct)]
-        object GetXML([MarshalAs(UnmanagedType.BStr)] [In] string strDPUserName, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object strDocName);
-
-        /// <summary>
-        /// The bool return is the COM VARIANT_BOOL result of the call. A failure HRESULT still
-        /// throws rather than returning false.
-        /// </summary>
-        [DispId(29)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        bool SetSource(int key, [MarshalAs(UnmanagedType.BStr)] [In] string newSourceName, int newSourceID, int newDomainID);
     }
     
     [CoClass(typeof(DataProviderClass))]
@@ -269,32 +111,6 @@ namespace zenbeno {
     public interface CmdBarControl : ICmdBarControl {
     }
     
-    /// <summary>
-    /// Add and get__Item must keep their relative slot order with GetEnumerator, matching
-    /// CmdBarControlsClass.
-    /// </summary>
-    [Guid("47A7427F-F2FB-11D1-A8E4-00A0C9A528DB")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [DefaultMember("Item")]
-    [ComImport()]
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public interface ICmdBarControls : System.Collections.IEnumerable {
-        
-        [DispId(0)]
-        CmdBarControl get__Item([MarshalAs(UnmanagedType.Struct)] [In] object Index);
-        
-        /// <summary>
-        /// Id and Before are optional VARIANTs. When omitted they are passed as Type.Missing, and
-        /// the callee applies its own defaults.
-        /// </summary>
-        [DispId(4)]
-        CmdBarControl Add(BoControlType Type, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Id, [Optional] [MarshalAs(UnmanagedType.Struct)] [In] object Before);
-        
-        [DispId(-4)]
-        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
-        new IEnumerator GetEnumerator();
-    }
-    
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("6C1E4C3D-F46E-11D1-A8E2-00A0C9A528DB")]
     [ComImport()]
@@ -316,46 +132,6 @@ namespace zenbeno {
     public interface CmdBars : ICmdBars {
     }
     
-    /// <summary>
-    /// PasteFace and CopyFace are declared before Delete and Execute. The slot order must stay as
-    /// written, even though the DispIds jump from 4 to 65547.
-    /// </summary>
-    [Guid("212A4F74-FEB1-11D1-A8E6-00A0C9A528DB")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [ComImport()]
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public interface ICmdBarButton {
-        
-        [DispId(3)]
-        void PasteFace();
-        
-        [DispId(4)]
-        void CopyFace();
-        
-        /// <summary>
-        /// The same DispIds, 65547 for Delete and 65548 for Execute, are used by buttons, controls
-        /// and popups. This lets late-bound callers treat the three alike.
-        /// </summary>
-        [DispId(65547)]
-        void Delete();
-        
-        [DispId(65548)]
-        void Execute();
-    }
-    
-    [Guid("63E3DEA5-FA3C-11D1-A8E3-00A0C9A528DB")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [ComImport()]
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public interface ICmdBarControl {
-        
-        [DispId(65547)]
-        void Delete();
-        
-        [DispId(65548)]
-        void Execute();
-    }
-    
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("689CC3C0-877B-11D1-8BFB-0000C0FDEBE3")]
     [ComImport()]
@@ -363,86 +139,11 @@ namespace zenbeno {
     public interface Column : IColumn {
     }
     
-    [DefaultMember("Item")]
-    [Guid("689CC27A-877B-11D1-8BFB-0000C0FDEBE3")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [ComImport()]
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    public interface IColumns : System.Collections.IEnumerable {
-        
-        [DispId(0)]
-        Column get__Item([MarshalAs(UnmanagedType.Struct)] [In] object Index);
-        
-        [DispId(-4)]
-        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
-        new IEnumerator GetEnumerator();
-    }
-    
     [ComImport()]
     [CoClass(typeof(ColumnsClass))]
     [Guid("689CC27B-877B-11D1-8BFB-0000C0FDEBE3")]
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public interface Columns : IColumns {
-    }
-    
-    /// <summary>
-    /// This mirrors ICmdBarControl member for member, but as a separate interface with its own
-    /// GUID. A popup reference cannot be cast to ICmdBarControl unless the COM object answers
-    /// QueryInterface for it.
-    /// </summary>
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [Guid("02040FE4-F2FD-11D1-A8E5-00A0C9A528DB")]
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    [ComImport()]
-    public interface ICmdBarPopup {
-        
-        [DispId(65547)]
-        void Delete();
-        
-        [DispId(65548)]
-        void Execute();
-    }
-    
-    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
-    [Guid("6C1E4C36-F46E-11D1-A8E2-00A0C9A528DB")]
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [DefaultMember("Item")]
-    [ComImport()]
-    public interface ICmdBars : System.Collections.IEnumerable {
-        
-        [DispId(0)]
-        CmdBar get__Item([MarshalAs(UnmanagedType.Struct)] [In] object Index);
-        
-        /// <summary>
-        /// Position is an enum passed by value. Name is a BSTR, and null marshals as a null BSTR.
-        /// </summary>
-        [DispId(8)]
-        CmdBar Add([MarshalAs(UnmanagedType.BStr)] [In] string Name, BoBarPosition Position);
-        
-        [DispId(-4)]
-        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
-        new IEnumerator GetEnumerator();
-    }
-    
-    /// <summary>
-    /// The default member here is OperandType rather than Item, so default-member access on a
-    /// condition resolves to get_OperandType.
-    /// </summary>
-    [InterfaceType(ComInterfaceType.InterfaceIsIUnknown)]
-    [DefaultMember("OperandType")]
-    [Guid("CEB6B4A8-7918-11D0-AF14-00A0C912DCDC")]
-    [ComVisible(false)]
-    [ComImport()]
-    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate)]
-    public interface ICondition {
-        
-        /// <summary>
-        /// get_OperandType is an indexed property getter exposed as a method. Index selects which
-        /// operand's type string is returned.
-        /// </summary>
-        [DispId(9)]
-        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
-        string get_OperandType(int Index);
     }
     
     /// <summary>
@@ -730,11 +431,18 @@ namespace zenbeno {
     [Guid("CEB6B203-7918-11D0-AF14-00A0C912DCDC")]
     public class ConditionClass : ICondition, Condition {
         
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [SpecialName]
+        [DispId(1)]
+        public virtual extern string Class { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        
+        [DispId(2)]
+        public virtual extern string Object { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        
+        [DispId(8)]
+        public virtual extern int OperandCount { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        
         [DispId(9)]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        public virtual extern string get_OperandType(int Index);
+        [IndexerName("OperandType")]
+        public virtual extern string this[int Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
     
     [ComImport()]
@@ -756,11 +464,11 @@ namespace zenbeno {
         [DispId(6)]
         public virtual extern void Remove(int Index);
         
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [SpecialName]
+        [DispId(3)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        
         [DispId(0)]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        public virtual extern Condition get__Item(int Index);
+        public virtual extern Condition this[int Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
         
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(-4)]
@@ -774,6 +482,15 @@ namespace zenbeno {
     [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ClassInterface(ClassInterfaceType.None)]
     public class DataProviderClass : IDataProvider, DataProvider {
+        
+        [DispId(3)]
+        public virtual extern string Name { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        
+        [DispId(9)]
+        public virtual extern Universe Universe { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        
+        [DispId(10)]
+        public virtual extern IQueries Queries { [MethodImpl(MethodImplOptions.InternalCall)] get; }
         
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(14)]

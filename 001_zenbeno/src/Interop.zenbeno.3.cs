@@ -47,6 +47,14 @@ namespace zenbeno
         [DispId((int)8)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void Delete();
+        [DispId((int)3)]
+        public virtual extern string Name { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId((int)4)]
+        public virtual extern string Formula { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId((int)5)]
+        public virtual extern BoObjectQualification Qualification { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+        [DispId((int)6)]
+        public virtual extern bool IsDataProviderObject { [MethodImpl(MethodImplOptions.InternalCall)] get; }
     }
     #endregion
 
@@ -69,10 +77,9 @@ namespace zenbeno
         /// same call.
         /// </summary>
         [DispId((int)0)]
-        [SpecialName]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        public virtual extern DocumentVariable get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+        public virtual extern DocumentVariable this[[MarshalAs(UnmanagedType.Struct)] object Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId((int)3)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall)] get; }
         [DispId((int)-4)]
         [TypeLibFunc((short)1)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

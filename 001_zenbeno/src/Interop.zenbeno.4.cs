@@ -73,6 +73,10 @@ namespace zenbeno
         string Locale { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x39)] get; }
         [DispId(0x3f)]
         string CUID { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x3f)] get; }
+        [DispId(0x40)]
+        DocumentVariables DocumentVariables { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x40)] get; }
+        [DispId(0x41)]
+        DataProviders DataProviders { [MethodImpl(MethodImplOptions.InternalCall), DispId(0x41)] get; }
         /// <summary>
         /// PreserveSig applies to dispatch methods too: Invoke failures still surface as
         /// COMException, since IDispatch reports errors through EXCEPINFO.

@@ -595,11 +595,11 @@ namespace zenbeno {
         /// Current instance of our Query collection.
         /// </summary>
         /// <param name="Index">Property Index as VARIANT&lt;br/&gt;&lt;para&gt;[in]</param>
-        [return: MarshalAs(UnmanagedType.Interface)]
         [DispId(0)]
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [SpecialName()]
-        Query get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+        Query this[[MarshalAs(UnmanagedType.Struct)] object Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(3)]
+        int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; }
         
         /// <summary>
         /// Enumerator for the query collection, marshaled from DISPID_NEWENUM. Add, at DispId 8,

@@ -12,6 +12,28 @@ namespace zenbeno {
     [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
     public class ApplicationClass : IApplication, Application, IApplicationEvents_Event {
 
+        // Properties
+
+        [System.Runtime.InteropServices.DispId(1)]
+        public virtual extern Application Application { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+        [System.Runtime.InteropServices.DispId(5)]
+        public virtual extern bool Visible { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set; }
+        [System.Runtime.InteropServices.DispId(6)]
+        public virtual extern bool Interactive { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] set; }
+        [System.Runtime.InteropServices.DispId(7)]
+        public virtual extern Documents Documents { [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
+
+        // Events
+
+        public virtual extern event IApplicationEvents_DocumentBeforeSaveEventHandler DocumentBeforeSave;
+        public virtual extern event IApplicationEvents_DocumentOpenEventHandler DocumentOpen;
+        public virtual extern event IApplicationEvents_DocumentActivateEventHandler DocumentActivate;
+        public virtual extern event IApplicationEvents_DocumentDeactivateEventHandler DocumentDeactivate;
+        public virtual extern event IApplicationEvents_DocumentBeforeCloseEventHandler DocumentBeforeClose;
+        public virtual extern event IApplicationEvents_DocumentAfterRefreshEventHandler DocumentAfterRefresh;
+        public virtual extern event IApplicationEvents_DocumentBeforeRefreshEventHandler DocumentBeforeRefresh;
+        public virtual extern event IApplicationEvents_NewDocumentEventHandler NewDocument;
+
         // Methods
 
         [System.Runtime.InteropServices.DispId(25)]

@@ -22,9 +22,10 @@ namespace zenbeno
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(6)]
         public virtual extern void RemoveByIndex([In] int Index);
-        [DispId(0), SpecialName, MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        public virtual extern Result get__Item([In] int Index);
+        [DispId(0)]
+        public virtual extern Result this[[In] int Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(3)]
+        public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall)] get; }
         /// <summary>
         /// The custom marshaler adapts the COM IEnumVARIANT into an IEnumerator for foreach.
         /// </summary>

@@ -28,10 +28,10 @@ namespace zenbeno
 		/// typed key.
 		/// </summary>
 		[System.Runtime.InteropServices.DispIdAttribute(0)]
-		[System.Runtime.CompilerServices.SpecialNameAttribute()]
-		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-		[return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)]
-		public virtual extern zenbeno.DataProvider get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+		public virtual extern zenbeno.DataProvider this[[MarshalAs(UnmanagedType.Struct)] object Index] { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.Interface)] get; }
+
+		[System.Runtime.InteropServices.DispIdAttribute(3)]
+		public virtual extern int Count { [System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)] get; }
 
 		[System.Runtime.InteropServices.DispIdAttribute(6)]
 		[System.Runtime.CompilerServices.MethodImplAttribute(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]

@@ -2,6 +2,7 @@ namespace zenbeno
 {
     using System;
     using System.Collections;
+    using System.Reflection;
     using System.Runtime.CompilerServices;
     using System.Runtime.InteropServices;
 
@@ -79,6 +80,7 @@ namespace zenbeno
     [InterfaceType(((short) (2)))]
     [Guid("6C1E4C3A-F46E-11D1-A8E2-00A0C9A528DB")]
     [TypeLibType(((short) (4096)))]
+    [DefaultMember("Item")]
     public interface ICmdBarControls : IEnumerable
     {
         /// <summary>
@@ -103,12 +105,21 @@ namespace zenbeno
         [return: MarshalAs(UnmanagedType.Interface)]
         CmdBarControl get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
 
+        /// <summary>
+        /// Id and Before are optional VARIANTs. When omitted they are passed as Type.Missing, and
+        /// the callee applies its own defaults.
+        /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(4)]
         [return: MarshalAs(UnmanagedType.Interface)]
         CmdBarControl Add(BoControlType Type, [Optional] [MarshalAs(UnmanagedType.Struct)] object Id, [Optional] [MarshalAs(UnmanagedType.Struct)] object Before);
     }
 
+    /// <summary>
+    /// This mirrors ICmdBarControl member for member, but as a separate interface with its own
+    /// GUID. A popup reference cannot be cast to ICmdBarControl unless the COM object answers
+    /// QueryInterface for it.
+    /// </summary>
     [ComImport]
     [InterfaceType(((short) (2)))]
     [Guid("03DC9564-FEF4-11D1-A8E6-00A0C9A528DB")]
@@ -128,6 +139,7 @@ namespace zenbeno
     [InterfaceType(((short) (2)))]
     [Guid("6C1E4C34-F46E-11D1-A8E2-00A0C9A528DB")]
     [TypeLibType(((short) (4096)))]
+    [DefaultMember("Item")]
     public interface ICmdBars : IEnumerable
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -142,6 +154,9 @@ namespace zenbeno
         [return: MarshalAs(UnmanagedType.Interface)]
         CmdBar get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
 
+        /// <summary>
+        /// Position is an enum passed by value. Name is a BSTR, and null marshals as a null BSTR.
+        /// </summary>
         [DispId(8)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
@@ -169,6 +184,7 @@ namespace zenbeno
     [InterfaceType(((short) (2)))]
     [Guid("26FF8680-7E78-11D0-AF14-00A0C912DCDC")]
     [TypeLibType(((short) (4096)))]
+    [DefaultMember("Item")]
     public interface IColumns : IEnumerable
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -187,16 +203,22 @@ namespace zenbeno
     /// <summary>
     /// TypeLibType 4112 adds the hidden flag to the dispatchable flag (4096). The interface still
     /// works, but browsers of the type library do not list it.
+    /// DefaultMember names "Item", but this interface declares only Execute. Default-member syntax
+    /// from late-bound callers therefore resolves against the COM object itself, not anything
+    /// declared here.
     /// </summary>
     [ComImport]
     [InterfaceType(((short) (2)))]
     [Guid("432E0A02-64B9-11D0-8B7A-0000C0FDEBE3")]
     [TypeLibType(((short) (4112)))]
+    [DefaultMember("Item")]
     public interface ICommand
     {
         /// <summary>
         /// TypeLibFunc 64 marks the member hidden. This changes only how the member is listed, not
         /// how it is called.
+        /// Execute takes no arguments and returns nothing. Any COM failure HRESULT comes back as an
+        /// exception at the call site.
         /// </summary>
         [DispId(7)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -208,6 +230,8 @@ namespace zenbeno
     [InterfaceType(((short) (2)))]
     [Guid("432E0A00-64B9-11D0-8B7A-0000C0FDEBE3")]
     [TypeLibType(((short) (4112)))]
+    [DefaultMember("Item")]
+    [ComVisible(false)]
     public interface ICommands : IEnumerable
     {
         /// <summary>
@@ -231,6 +255,10 @@ namespace zenbeno
         [return: MarshalAs(UnmanagedType.Interface)]
         Command get__Item(int Index);
 
+        /// <summary>
+        /// The lookup key is a BoCommandID value rather than a position, so it is a second way into
+        /// the same collection.
+        /// </summary>
         [DispId(5)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName()]
@@ -243,15 +271,32 @@ namespace zenbeno
     [InterfaceType(((short) (2)))]
     [Guid("CEB6B202-7918-11D0-AF14-00A0C912DCDC")]
     [TypeLibType(((short) (4096)))]
+    [ComVisible(false)]
     public interface ICondition
     {
+        [DispId(1)]
+        string Class { [MethodImpl(MethodImplOptions.InternalCall), DispId(1)] get; }
+
+        [DispId(2)]
+        string Object { [MethodImpl(MethodImplOptions.InternalCall), DispId(2)] get; }
+
+        [DispId(8)]
+        int OperandCount { [MethodImpl(MethodImplOptions.InternalCall), DispId(8)] get; }
+
+        /// <summary>
+        /// The default member here is OperandType rather than Item, so default-member access on a
+        /// condition resolves to get_OperandType. Index selects which operand's type string is
+        /// returned.
+        /// </summary>
         [DispId(9)]
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [SpecialName()]
-        [return: MarshalAs(UnmanagedType.BStr)]
-        string get_OperandType(int Index);
+        [IndexerName("OperandType")]
+        string this[int Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; }
     }
 
+    /// <summary>
+    /// Conditions is the one collection here with both Add and Remove. Remove takes a positional
+    /// int, so removing items while iterating by position shifts later indexes.
+    /// </summary>
     [ComImport]
     [InterfaceType(((short) (2)))]
     [Guid("CEB6B200-7918-11D0-AF14-00A0C912DCDC")]
@@ -281,11 +326,15 @@ namespace zenbeno
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void Remove(int Index);
 
+        [DispId(3)]
+        int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; }
+
+        /// <summary>
+        /// Index is positional. The valid range and base are whatever the COM object enforces; an
+        /// out-of-range value surfaces as a COMException.
+        /// </summary>
         [DispId(0)]
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [SpecialName()]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        Condition get__Item(int Index);
+        Condition this[int Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     [ComImport]
@@ -294,6 +343,15 @@ namespace zenbeno
     [TypeLibType(((short) (4096)))]
     public interface IDataProvider
     {
+        [DispId(3)]
+        string Name { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; }
+
+        [DispId(9)]
+        Universe Universe { [MethodImpl(MethodImplOptions.InternalCall), DispId(9)] get; }
+
+        [DispId(10)]
+        IQueries Queries { [MethodImpl(MethodImplOptions.InternalCall), DispId(10)] get; }
+
         [DispId(14)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [TypeLibFunc(((short) (64)))]
@@ -332,6 +390,10 @@ namespace zenbeno
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void Unload();
 
+        /// <summary>
+        /// ConnectionName goes over as a BSTR. A null string marshals as a null BSTR rather than an
+        /// empty one.
+        /// </summary>
         [DispId(23)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void ExportToRDBMS([MarshalAs(UnmanagedType.BStr)] string ConnectionName, BoConnectionType ConnectionType);
@@ -394,10 +456,10 @@ namespace zenbeno
         /// changes made to it on that side are not copied back.
         /// </summary>
         [DispId(0)]
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [SpecialName()]
-        [return: MarshalAs(UnmanagedType.Interface)]
-        DataProvider get__Item([MarshalAs(UnmanagedType.Struct)][In]			 object Index);
+        DataProvider this[[MarshalAs(UnmanagedType.Struct)][In]			 object Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(3)]
+        int Count { [MethodImpl(MethodImplOptions.InternalCall), DispId(3)] get; }
 
         [DispId(6)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
