@@ -596,9 +596,9 @@ Module Module1
 
                                 obj_str_line = Worksheet.ReadLine
 
-                                If InStr(obj_str_line, "<Name>", 1) > 0 Then
+                                If InStr(obj_str_line, "<Name>", CompareMethod.Text) > 0 Then
 
-                                    obj_str_line = obj_str_line.Substring(InStr(obj_str_line, "<Name>", 1) + 5, InStr(obj_str_line, "</Name>", 1) - InStr(obj_str_line, "<Name>", 1) - 6)
+                                    obj_str_line = obj_str_line.Substring(InStr(obj_str_line, "<Name>", CompareMethod.Text) + 5, InStr(obj_str_line, "</Name>", CompareMethod.Text) - InStr(obj_str_line, "<Name>", CompareMethod.Text) - 6)
 
                                     If InStr(1, last_obj, "|" & obj_str_line & "|") = 0 Then
 
