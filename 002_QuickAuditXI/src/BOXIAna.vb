@@ -89,6 +89,7 @@ Public Class BOXIAna
             Add_Folders(TreeView.Nodes.Add("Universes"), universes, "Universe", ".unv")
             Add_Folders(TreeView.Nodes.Add("Desktop Intelligence"), documents, "FullClient", ".rep")
             Add_Folders(TreeView.Nodes.Add("Web Intelligence"), documents, "Webi", ".wid")
+            TreeView.ExpandAll()
             ExportBtn.Enabled = True
             Update_Log("Info", "Login success")
         Catch ex As Exception
