@@ -357,25 +357,14 @@ Namespace Designer
     End Class
 
     Public Class Context
-        Inherits UniverseItem
+        Inherits UniverseEntry
 
         Friend Sub New(ByVal element As XmlElement)
             MyBase.New(element)
         End Sub
-
-        Public ReadOnly Property Name As String
-            Get
-                Return Text("Name")
-            End Get
-        End Property
-        Public ReadOnly Property Description As String
-            Get
-                Return Text("Description")
-            End Get
-        End Property
     End Class
 
-    ''' <summary>What classes, objects and conditions share.</summary>
+    ''' <summary>What contexts, classes, objects and conditions share.</summary>
     Public MustInherit Class UniverseEntry
         Inherits UniverseItem
 

@@ -101,7 +101,7 @@ Public Class BOXIAna
     ' the kind become leaves named with the extension that the exports look for.
     Private Sub Add_Folders(ByVal Root_Node As TreeNode, ByVal oInfoObjects As CrystalInfoStoreLib.InfoObjects, ByVal kind As String, ByVal extension As String)
         Dim folders As New Dictionary(Of Integer, TreeNode)
-        Dim Parent_Node As TreeNode
+        Dim Parent_Node As TreeNode = Nothing
 
         For Each oInfoObject As CrystalInfoStoreLib.InfoObject In oInfoObjects
             If oInfoObject.Kind = "Folder" Then folders(oInfoObject.ID) = New TreeNode(oInfoObject.Title) With {.ToolTipText = oInfoObject.CUID}

@@ -6,15 +6,16 @@ Public Class ExportTests
 
     <Fact>
     Public Sub CMS_security_exports_actors_links_objects_rights_and_instances()
-        Connect()
-        Window.limit_users = 4
+        ' Eight more users, so that the evaluation limit of 10 cuts the query after the first two.
+        Connect(Sample.Replace("</CI_SYSTEMOBJECTS>", String.Concat(Enumerable.Range(20, 8).Select(Function(i) "<InfoObject SI_ID='" & i & "' SI_NAME='User " & i & "' SI_KIND='User' SI_PROGID='CrystalEnterprise.USER' SI_CREATION_TIME='t' SI_UPDATE_TS='t' SI_CHANGEPASSWORD='f' SI_FORCE_PASSWORD_CHANGE='f' SI_PASSWORDEXPIRE='f' SI_NAMEDUSER='f'><SI_ALIASES SI_TOTAL='0'/></InfoObject>")) & "</CI_SYSTEMOBJECTS>"))
         Node(0, 0).Checked = True
         Node(0, 1).Checked = True
         Node(0, 2).Checked = True
 
         Dim ds As DataSet = Export()
 
-        Assert.Equal({"Administrator", "Everyone", "Tom ""T"" Jones", "Admins"}, Values(ds.Tables("CMS_REP_SEC_ACTORS"), "SI_NAME"))
+        Assert.Equal({"Administrator", "Everyone", "Tom ""T"" Jones", "Admins", "Guest", "User 20", "User 21"}, Values(ds.Tables("CMS_REP_SEC_ACTORS"), "SI_NAME").Take(7))
+        Assert.Equal(10, ds.Tables("CMS_REP_SEC_ACTORS").Rows.Count)
         Assert.Equal({"secEnterprise:Administrator", "secLDAP:admin"}, Values(ds.Tables("CMS_REP_SEC_ALIASES"), "SI_NAME"))
         Assert.Equal({"Member 12>1", "Member 14>1", "Sub Group 2>1", "Member 12>2", "Uni_DP 200>400", "Uni_Connection 400>401"},
                      ds.Tables("CMS_REP_SEC_LINKS").Rows.Cast(Of DataRow).Select(Function(r) r("LINK_TYPE") & " " & r("ID_FROM") & ">" & r("ID_TO")))
