@@ -26,8 +26,7 @@ Namespace Designer
         Public Property Interactive As Boolean
 
         Public Sub Logon(ByVal UserName As String, ByVal Password As String, ByVal CMSName As String, ByVal Authentication As String)
-            repository = New XmlDocument
-            repository.Load(CMSName)
+            repository = CrystalInfoStoreLib.InfoStore.LoadRepository(CMSName)
         End Sub
 
         Public ReadOnly Property Universes As Universes
