@@ -13,6 +13,11 @@ Namespace ADODB
         adParamInput = 1
     End Enum
 
+    Public Enum ObjectStateEnum
+        adStateClosed = 0
+        adStateOpen = 1
+    End Enum
+
     Public Class Connection
         Friend ReadOnly Odbc As New OdbcConnection
 
@@ -28,6 +33,12 @@ Namespace ADODB
         Public Sub Open()
             Odbc.Open()
         End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(Odbc.State = System.Data.ConnectionState.Open, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+            End Get
+        End Property
 
         ''' <summary>Runs the statement; the Recordset holds the first row it returns, if any.</summary>
         Public Function Execute(ByVal CommandText As String) As Recordset

@@ -118,11 +118,16 @@ namespace zenbeno
         event IApplicationEvents_DocumentBeforeRefreshEventHandler IApplicationEvents_Event.DocumentBeforeRefresh { add { this.add_DocumentBeforeRefresh(value); } remove { this.remove_DocumentBeforeRefresh(value); } }
         event IApplicationEvents_NewDocumentEventHandler IApplicationEvents_Event.NewDocument { add { this.add_NewDocument(value); } remove { this.remove_NewDocument(value); } }
 
+        ~IApplicationEvents_EventProvider()
+        {
+            this.Cleanup();
+        }
+
         /// <summary>
-        /// The cleanup Dispose runs: every sink still advised is unadvised and the connection
-        /// point is released.
+        /// The cleanup Dispose and the finalizer run: every sink still advised is unadvised and
+        /// the connection point is released.
         /// </summary>
-        private void Finalize()
+        private void Cleanup()
         {
             Monitor.Enter(this);
             try

@@ -251,7 +251,7 @@ namespace zenbeno
 
         public void Dispose()
         {
-            this.Finalize();
+            this.Cleanup();
             GC.SuppressFinalize(this);
         }
 

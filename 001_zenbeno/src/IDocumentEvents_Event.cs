@@ -43,11 +43,16 @@ namespace zenbeno
         event IDocumentEvents_AfterRefreshEventHandler IDocumentEvents_Event.AfterRefresh { add { this.add_AfterRefresh(value); } remove { this.remove_AfterRefresh(value); } }
         event IDocumentEvents_BeforeRefreshEventHandler IDocumentEvents_Event.BeforeRefresh { add { this.add_BeforeRefresh(value); } remove { this.remove_BeforeRefresh(value); } }
 
+        ~IDocumentEvents_EventProvider()
+        {
+            this.Cleanup();
+        }
+
         /// <summary>
-        /// The cleanup Dispose runs: every sink still advised is unadvised and the connection
-        /// point is released.
+        /// The cleanup Dispose and the finalizer run: every sink still advised is unadvised and
+        /// the connection point is released.
         /// </summary>
-        private void Finalize()
+        private void Cleanup()
         {
             Monitor.Enter(this);
             try

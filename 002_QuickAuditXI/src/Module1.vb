@@ -305,6 +305,7 @@ Module Module1
             con = Nothing
 
         Catch ex As Exception
+            If con.State = ADODB.ObjectStateEnum.adStateOpen Then con.Close()
             Update_Log("Error", " Error during the connection to the target database: " & ex.ToString)
             TEST_DSN = False
         End Try
@@ -458,6 +459,7 @@ Module Module1
             oApp.Logoff()
 
         Catch ex As Exception
+            If oApp IsNot Nothing Then oApp.Logoff()
             If Err.Number <> 0 Then MsgBox("Error " & Str(Err.Number) & " : " & Err.Description & "-")
 
         End Try
@@ -585,6 +587,7 @@ Module Module1
 
                         Try
 
+                            Worksheet = Nothing
                             FileCopy(Doc_Root_Path + Doc_File_Name + File_Name, Doc_Path & "TempObjects")
                             Worksheet = FSO.OpenTextFile(Doc_Path & "TempObjects", 1)
 
@@ -624,6 +627,7 @@ Module Module1
                             Worksheet.Close()
 
                         Catch
+                            If Worksheet IsNot Nothing Then Worksheet.Close()
                             Update_Log("Error", "Cannot extract data from " & Doc_Root_Path & Doc_File_Name & File_Name & "file")
 
                         End Try
@@ -656,7 +660,6 @@ Module Module1
                 users_row("SI_ID") = oInfoObjects.Item(k).ID
                 users_row("SI_PARENTID") = oInfoObjects.Item(k).ParentID
                 users_row("SI_PARENTCUID") = oInfoObjects.Item(k).ParentCUID
-                users_row("SI_PARENTCUID") = ""
                 users_row("SI_CUID") = oInfoObjects.Item(k).CUID
                 users_row("SI_KIND") = oInfoObjects.Item(k).Kind
 
@@ -932,8 +935,10 @@ Module Module1
         Next
 
         ' make the last commits
-        cmd = "Commit"
-        con.Execute(cmd)
+        If commit Then
+            cmd = "Commit"
+            con.Execute(cmd)
+        End If
 
     End Sub
 
@@ -972,7 +977,7 @@ Module Module1
         For index1 = 0 To ds.Tables.Count - 1
 
             cur_file_name = "QuickAudit_" & ds.Tables(index1).TableName & "_Export.csv"
-            FO = My.Computer.FileSystem.OpenTextFileWriter(path & cur_file_name, False, System.Text.Encoding.ASCII)
+            FO = My.Computer.FileSystem.OpenTextFileWriter(path & cur_file_name, False, New System.Text.UTF8Encoding(False))
 
             cmd = ""
             ' fill csv line with the columns titles
@@ -1027,6 +1032,7 @@ Module Module1
 
         Update_Log("Info", "Log in BusinessObjects CMS")
         oApp = oSessionMgr.Logon(BOXIAna.LoginTxt.Text, BOXIAna.PasswordTxt.Text, BOXIAna.CMSTxt.Text, "secEnterprise")
+        Try
         Dim oInfoStore As CrystalInfoStoreLib.InfoStore = oApp.Service("", "InfoStore")
         Update_Log("Info", "Login success")
 
@@ -1556,7 +1562,9 @@ Module Module1
             BOXIAna.ProgressBar.Value = BOXIAna.ProgressBar.Value + 60
 
         End If
-        oApp.Logoff()
+        Finally
+            oApp.Logoff()
+        End Try
 
     End Sub
 

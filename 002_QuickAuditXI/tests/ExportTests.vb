@@ -126,11 +126,12 @@ Public Class ExportTests
         ds.Tables.Add("NAMES").Columns.Add("NAME")
         ds.Tables("NAMES").Columns.Add("NOTE")
         ds.Tables("NAMES").Rows.Add("Tom ""T"" Jones", "first" & vbCrLf & "second")
+        ds.Tables("NAMES").Rows.Add("Zoë Gäst", "")
         Open()
 
         Module1.Export_DataSet_2csv(ds, Folder & "/")
 
-        Assert.Equal({"""NAME"",""NOTE""", """Tom """"T"""" Jones"",""first  second"""}, File.ReadAllLines(Path.Combine(Folder, "QuickAudit_NAMES_Export.csv")))
+        Assert.Equal({"""NAME"",""NOTE""", """Tom """"T"""" Jones"",""first  second""", """Zoë Gäst"","""""}, File.ReadAllLines(Path.Combine(Folder, "QuickAudit_NAMES_Export.csv")))
     End Sub
 
     ''' <summary>Needs the DSN QuickAuditTest on a database loaded with the schema: .ci/run makes it.</summary>
@@ -158,6 +159,18 @@ Public Class ExportTests
             Assert.Equal(5L, CLng(sql("SELECT COUNT(*) FROM CMS_REP_SEC_ACTORS")))
             Assert.Equal("Tom ""T"" Jones", sql("SELECT SI_NAME FROM CMS_REP_SEC_ACTORS WHERE SI_ID = '14'"))
             Assert.Equal(Window.Snapshot_Date, sql("SELECT Value_Str FROM CMS_REP_SYSTEM WHERE Variable_Str = 'SecuritySnapshot'"))
+
+            ' Without Commit chosen, the export leaves the caller's transaction open.
+            Dim con As New ADODB.Connection With {.ConnectionString = "DSN=QuickAuditTest;UID=quickaudit;PWD=quickaudit"}
+            Dim ds As New DataSet
+            ds.Tables.Add("CMS_REP_SEC_ACTORS").Columns.Add("SI_NAME")
+            ds.Tables(0).Rows.Add("new actor")
+            con.Open()
+            con.Execute("BEGIN")
+            Module1.Export_DataSet_2ADODB(con, ds, True, False)
+            con.Execute("ROLLBACK")
+            con.Close()
+            Assert.Equal(5L, CLng(sql("SELECT COUNT(*) FROM CMS_REP_SEC_ACTORS")))
 
             sql("UPDATE CMS_REP_SYSTEM SET Value_Str = '0.9' WHERE Variable_Str = 'Version'")
             Try
