@@ -137,7 +137,8 @@ Public Class ExportTests
     ''' <summary>Needs the DSN QuickAuditTest on a database loaded with the schema: .ci/run makes it.</summary>
     <Fact>
     Public Sub ODBC_target_gets_the_rows_the_snapshot_dates_and_loses_old_rows_on_request()
-        Using db As New OdbcConnection("DSN=QuickAuditTest;UID=quickaudit;PWD=quickaudit")
+        Const target As String = "DSN=QuickAuditTest;UID=quickaudit;PWD=quickaudit"
+        Using db As New OdbcConnection(target)
             db.Open()
             Dim sql As Func(Of String, Object) = Function(text) New OdbcCommand(text, db).ExecuteScalar()
             sql("DELETE FROM CMS_REP_SEC_ACTORS")
@@ -161,7 +162,7 @@ Public Class ExportTests
             Assert.Equal(Window.Snapshot_Date, sql("SELECT Value_Str FROM CMS_REP_SYSTEM WHERE Variable_Str = 'SecuritySnapshot'"))
 
             ' Without Commit chosen, the export leaves the caller's transaction open.
-            Dim con As New ADODB.Connection With {.ConnectionString = "DSN=QuickAuditTest;UID=quickaudit;PWD=quickaudit"}
+            Dim con As New ADODB.Connection With {.ConnectionString = target}
             Dim ds As New DataSet
             ds.Tables.Add("CMS_REP_SEC_ACTORS").Columns.Add("SI_NAME")
             ds.Tables(0).Rows.Add("new actor")
