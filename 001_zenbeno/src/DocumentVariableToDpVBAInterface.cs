@@ -6,10 +6,10 @@ namespace zenbeno
 
     #region public enum zenbeno.GraphOutputType
     /// <summary>
-    /// TypeLibType 16 marks the enum as hidden in the type library; the numeric values are passed
+    /// FHidden marks the enum as hidden in the type library; the numeric values are passed
     /// to COM as is, so they must not be renumbered.
     /// </summary>
-    [TypeLibType((short)16)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public enum GraphOutputType
     {
         /// <summary>
@@ -28,9 +28,9 @@ namespace zenbeno
     /// reach members only through the implemented COM interfaces, and the Guid must match the
     /// coclass registered by the library.
     /// </summary>
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
-    [TypeLibType((short)2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("5825DB6A-FEC5-11D1-A588-0000C0EAEBE3")]
     public class DocumentVariableClass : IDocumentVariable, DocumentVariable
     {
@@ -59,9 +59,9 @@ namespace zenbeno
     #endregion
 
     #region public class zenbeno.DocumentVariablesClass
-    [TypeLibType((short)2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("5825DB67-FEC5-11D1-A588-0000C0EAEBE3")]
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
     public class DocumentVariablesClass : IDocumentVariables, DocumentVariables, IEnumerable
     {
@@ -81,7 +81,7 @@ namespace zenbeno
         [DispId((int)3)]
         public virtual extern int Count { [MethodImpl(MethodImplOptions.InternalCall)] get; }
         [DispId((int)-4)]
-        [TypeLibFunc((short)1)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=" +
             "2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
@@ -90,10 +90,10 @@ namespace zenbeno
     #endregion
 
     #region public class zenbeno.DocumentsClass
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
     [Guid("A2AD6F04-5766-11D0-AF14-00A0C912DCDC")]
-    [TypeLibType((short)2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class DocumentsClass : IDocuments, Documents, IEnumerable
     {
         /// <summary>
@@ -105,10 +105,10 @@ namespace zenbeno
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern IDocument Open([Optional, MarshalAs(UnmanagedType.Struct)] object FileName, [Optional, MarshalAs(UnmanagedType.Struct)] object NoAutomaticRefresh, [Optional, MarshalAs(UnmanagedType.Struct)] object ReadOnly, [Optional, MarshalAs(UnmanagedType.Struct)] object Password, [Optional, MarshalAs(UnmanagedType.Struct)] object WriteResPassword);
         /// <summary>
-        /// TypeLibFunc 64 marks the member hidden in the type library; it still binds and runs
+        /// FHidden marks the member hidden in the type library; it still binds and runs
         /// normally.
         /// </summary>
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId((int)5)]
         public virtual extern void Receive([Optional, MarshalAs(UnmanagedType.Struct)] object Name, [Optional, MarshalAs(UnmanagedType.Struct)] object DestDir);
@@ -116,7 +116,7 @@ namespace zenbeno
         [return: MarshalAs(UnmanagedType.Interface)]
         [DispId((int)6)]
         public virtual extern IDocument Add();
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId((int)7)]
         public virtual extern void ReceiveFromDAS(int DocId, int BatchID, int RepoId, [MarshalAs(UnmanagedType.BStr)] string DestDir);
@@ -131,14 +131,14 @@ namespace zenbeno
         public virtual extern IDocument get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId((int)9)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern BoDocumentMacroState DocumentContainsMacros([MarshalAs(UnmanagedType.BStr)] string FileName);
         /// <summary>
         /// Same arguments as Open, with QueryString added last; argument order is fixed by
         /// position, so new parameters can only go at the end.
         /// </summary>
         [return: MarshalAs(UnmanagedType.Interface)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId((int)10)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern IDocument OpenEx([Optional, MarshalAs(UnmanagedType.Struct)] object FileName, [Optional, MarshalAs(UnmanagedType.Struct)] object NoAutomaticRefresh, [Optional, MarshalAs(UnmanagedType.Struct)] object ReadOnly, [Optional, MarshalAs(UnmanagedType.Struct)] object Password, [Optional, MarshalAs(UnmanagedType.Struct)] object WriteResPassword, [Optional, MarshalAs(UnmanagedType.Struct)] object QueryString);
@@ -148,7 +148,7 @@ namespace zenbeno
         /// plain 32-bit integers.
         /// </summary>
         [DispId((int)11)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void ReceiveEx(int DocumentId, [MarshalAs(UnmanagedType.Struct)] object DocName, [MarshalAs(UnmanagedType.Struct)] object Domain, int DocDate, uint DocSize, int repoType, [MarshalAs(UnmanagedType.Struct)] object DestDir, [MarshalAs(UnmanagedType.Struct)] object sToken);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -162,17 +162,17 @@ namespace zenbeno
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=" +
             "2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
-        [TypeLibFunc((short)1)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [DispId((int)-4)]
         public virtual extern IEnumerator GetEnumerator();
     }
     #endregion
 
     #region public class zenbeno.DpVBAColumnClass
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
     [Guid("2CCEEB2F-CA05-11D1-A554-0000C0EAEBE3")]
-    [TypeLibType((short)2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class DpVBAColumnClass : IDpVBAColumn, DpVBAColumn
     {
         /// <summary>
@@ -199,22 +199,22 @@ namespace zenbeno
         public virtual extern bool Delete();
         [DispId((int)11)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void SetHierarchy(int Index);
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId((int)12)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void SetHierarchyName([MarshalAs(UnmanagedType.BStr)] string Name);
         [DispId((int)15)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string GetCustomSort();
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId((int)16)]
         public virtual extern int SetCustomSort([MarshalAs(UnmanagedType.Struct)] object aCustomSort);
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.BStr)]
         [DispId((int)17)]
@@ -223,8 +223,8 @@ namespace zenbeno
     #endregion
 
     #region public class zenbeno.DpVBAColumnsClass
-    [ClassInterface((short)0)]
-    [TypeLibType((short)2)]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("2CCEEB2C-CA05-11D1-A554-0000C0EAEBE3")]
     [ComImport]
     public class DpVBAColumnsClass : IDpVBAColumns, DpVBAColumns, IEnumerable
@@ -255,11 +255,11 @@ namespace zenbeno
         [DispId((int)7)]
         public virtual extern int AddLine([MarshalAs(UnmanagedType.Struct)] object newValue);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId((int)8)]
         public virtual extern int SetColumnMapping([MarshalAs(UnmanagedType.Struct)] object Value);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)1)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=" +
             "2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId((int)-4)]
@@ -268,9 +268,9 @@ namespace zenbeno
     #endregion
 
     #region public class zenbeno.DpVBACubesClass
-    [ClassInterface((short)0)]
+    [ClassInterface(ClassInterfaceType.None)]
     [ComImport]
-    [TypeLibType((short)2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("2CCEEB26-CA05-11D1-A554-0000C0EAEBE3")]
     public class DpVBACubesClass : IDpVBACubes, DpVBACubes, IEnumerable
     {
@@ -283,10 +283,10 @@ namespace zenbeno
         /// Sets the cube count before cubes are accessed by index.
         /// </summary>
         [DispId((int)3)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void SetNbCubes(int nNewValue);
-        [TypeLibFunc((short)1)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [DispId((int)-4)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=" +
@@ -298,8 +298,8 @@ namespace zenbeno
     #region public class zenbeno.DpVBAInterfaceClass
     [Guid("2CCEEB23-CA05-11D1-A554-0000C0EAEBE3")]
     [ComImport]
-    [ClassInterface((short)0)]
-    [TypeLibType((short)2)]
+    [ClassInterface(ClassInterfaceType.None)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class DpVBAInterfaceClass : IDpVBAInterface, DpVBAInterface
     {
         /// <summary>
@@ -316,7 +316,7 @@ namespace zenbeno
         /// </summary>
         [DispId((int)10)]
         [return: MarshalAs(UnmanagedType.IDispatch)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern object Private(int longVal);
     }

@@ -6,7 +6,7 @@ namespace zenbeno
     /// Sink object the event source calls into; each interface method forwards to the one delegate
     /// stored for that event, and does nothing when none is stored.
     /// </summary>
-    [TypeLibType(((short)((short)TypeLibTypeFlags.FHidden)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     [ClassInterface(ClassInterfaceType.None)]
     public sealed class IApplicationEvents_SinkHelper : IApplicationEvents
     {

@@ -7,14 +7,14 @@ namespace zenbeno
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// InterfaceType 2 is dispatch-only, so every call is made through IDispatch by DispId rather
+    /// InterfaceIsIDispatch is dispatch-only, so every call is made through IDispatch by DispId rather
     /// than by vtable slot. Member order here has no effect, but each DispId must match the type
     /// library exactly or the call reaches the wrong member or fails at run time.
     /// </summary>
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("6C1E4C37-F46E-11D1-A8E2-00A0C9A528DB")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface ICmdBar
     {
         /// <summary>
@@ -35,9 +35,9 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("212A4F74-FEB1-11D1-A8E6-00A0C9A528DB")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface ICmdBarButton
     {
         [DispId(3)]
@@ -62,9 +62,9 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("63E3DEA4-FA3C-11D1-A8E3-00A0C9A528DB")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface ICmdBarControl
     {
         [DispId(65547)]
@@ -77,9 +77,9 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("6C1E4C3A-F46E-11D1-A8E2-00A0C9A528DB")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [DefaultMember("Item")]
     public interface ICmdBarControls : IEnumerable
     {
@@ -90,7 +90,7 @@ namespace zenbeno
         /// member.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
@@ -121,9 +121,9 @@ namespace zenbeno
     /// QueryInterface for it.
     /// </summary>
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("03DC9564-FEF4-11D1-A8E6-00A0C9A528DB")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface ICmdBarPopup
     {
         [DispId(65547)]
@@ -136,15 +136,15 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("6C1E4C34-F46E-11D1-A8E2-00A0C9A528DB")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [DefaultMember("Item")]
     public interface ICmdBars : IEnumerable
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(-4)]
-        [TypeLibFunc(((short) (1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
 
@@ -164,9 +164,9 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("26FF8683-7E78-11D0-AF14-00A0C912DCDC")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface IColumn
     {
         [DispId(5)]
@@ -181,14 +181,14 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("26FF8680-7E78-11D0-AF14-00A0C912DCDC")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [DefaultMember("Item")]
     public interface IColumns : IEnumerable
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
@@ -201,46 +201,46 @@ namespace zenbeno
     }
 
     /// <summary>
-    /// TypeLibType 4112 adds the hidden flag to the dispatchable flag (4096). The interface still
+    /// FHidden is added to FDispatchable. The interface still
     /// works, but browsers of the type library do not list it.
     /// DefaultMember names "Item", but this interface declares only Execute. Default-member syntax
     /// from late-bound callers therefore resolves against the COM object itself, not anything
     /// declared here.
     /// </summary>
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("432E0A02-64B9-11D0-8B7A-0000C0FDEBE3")]
-    [TypeLibType(((short) (4112)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     [DefaultMember("Item")]
     public interface ICommand
     {
         /// <summary>
-        /// TypeLibFunc 64 marks the member hidden. This changes only how the member is listed, not
+        /// FHidden marks the member hidden. This changes only how the member is listed, not
         /// how it is called.
         /// Execute takes no arguments and returns nothing. Any COM failure HRESULT comes back as an
         /// exception at the call site.
         /// </summary>
         [DispId(7)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void Execute();
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("432E0A00-64B9-11D0-8B7A-0000C0FDEBE3")]
-    [TypeLibType(((short) (4112)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FDispatchable)]
     [DefaultMember("Item")]
     [ComVisible(false)]
     public interface ICommands : IEnumerable
     {
         /// <summary>
-        /// TypeLibFunc 1 marks the enumerator restricted, so scripting clients reach it only
+        /// FRestricted marks the enumerator restricted, so scripting clients reach it only
         /// through their own for-each support.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [DispId(-4)]
-        [TypeLibFunc(((short) (1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
 
@@ -251,7 +251,7 @@ namespace zenbeno
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName()]
-        [TypeLibFunc(((short) (64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         Command get__Item(int Index);
 
@@ -262,15 +262,15 @@ namespace zenbeno
         [DispId(5)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [SpecialName()]
-        [TypeLibFunc(((short) (64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         Command get_ItemID(BoCommandID Id);
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("CEB6B202-7918-11D0-AF14-00A0C912DCDC")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [ComVisible(false)]
     public interface ICondition
     {
@@ -298,13 +298,13 @@ namespace zenbeno
     /// int, so removing items while iterating by position shifts later indexes.
     /// </summary>
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("CEB6B200-7918-11D0-AF14-00A0C912DCDC")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface IConditions : IEnumerable
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
@@ -338,9 +338,9 @@ namespace zenbeno
     }
 
     [ComImport]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("BBCAFDF2-6228-11D0-8B78-0000C0FDEBE3")]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     public interface IDataProvider
     {
         [DispId(3)]
@@ -354,7 +354,7 @@ namespace zenbeno
 
         [DispId(14)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void Activate();
 
         [DispId(15)]
@@ -408,7 +408,7 @@ namespace zenbeno
         /// </summary>
         [DispId(25)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short)64))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Struct)]
         object GetXML(
                [In] [MarshalAs(UnmanagedType.BStr)] string strDPUserName, 
@@ -420,7 +420,7 @@ namespace zenbeno
         /// </summary>
         [DispId(29)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short)64))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         bool SetSource(
                int key, 
                [In] [MarshalAs(UnmanagedType.BStr)] string newSourceName, 
@@ -429,13 +429,13 @@ namespace zenbeno
     }
 
     [ComImport]
-    [TypeLibType(((short) (4096)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [Guid("BBCAFDF0-6228-11D0-8B78-0000C0FDEBE3")]
-    [InterfaceType(((short) (2)))]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IDataProviders : IEnumerable
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (1)))]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         [DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType = "System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         new IEnumerator GetEnumerator();
@@ -468,12 +468,12 @@ namespace zenbeno
 
         [DispId(7)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc(((short) (64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Struct)]
         object GetXML([Optional][MarshalAs(UnmanagedType.Struct)][In]			 object strDocName);
 
         [DispId(8)]
-        [TypeLibFunc(((short) (64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         DataProvider AddQueryTechniqueEx([MarshalAs(UnmanagedType.BStr)][In]			 string UniverseName, 
@@ -481,8 +481,8 @@ namespace zenbeno
     }
 
     [ComImport]
-    [TypeLibType(((short) (4096)))]
-    [InterfaceType(((short) (2)))]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("45F05AA0-9C79-11D0-AF14-00A0C912DCDC")]
     public interface IDocAgentOption
     {

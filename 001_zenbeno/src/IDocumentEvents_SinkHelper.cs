@@ -6,7 +6,7 @@ namespace zenbeno
     /// Per-document sink; unlike the application sink, its methods carry no document argument,
     /// because each sink serves only the document it was connected to.
     /// </summary>
-    [TypeLibType(((short)((short)TypeLibTypeFlags.FHidden)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     [ClassInterface(ClassInterfaceType.None)]
     public sealed class IDocumentEvents_SinkHelper : IDocumentEvents
     {

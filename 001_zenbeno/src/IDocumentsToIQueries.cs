@@ -7,7 +7,7 @@ namespace zenbeno {
     
     [ComImport]
     [Guid("A2AD6F03-5766-11D0-AF14-00A0C912DCDC")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IDocuments : System.Collections.IEnumerable {
         /// <summary>
@@ -34,7 +34,7 @@ namespace zenbeno {
         /// <param name="DestDir">Property DestDir as VARIANT&lt;br/&gt;&lt;para&gt;[in, optional]</param>
         [DispId(5)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void Receive([MarshalAs(UnmanagedType.Struct), Optional()] object Name,
                     [MarshalAs(UnmanagedType.Struct), Optional()] object DestDir);
         
@@ -55,7 +55,7 @@ namespace zenbeno {
         /// <param name="DestDir">Property DestDir as BSTR&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(7)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void ReceiveFromDAS(int DocId,
                             int BatchID,
                             int RepoId,
@@ -77,7 +77,7 @@ namespace zenbeno {
         /// <param name="FileName">Property FileName as BSTR&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(9)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         BoDocumentMacroState DocumentContainsMacros([MarshalAs(UnmanagedType.BStr)] string FileName);
         
         /// <summary>
@@ -92,7 +92,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.Interface)]
         [DispId(10)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         IDocument OpenEx([MarshalAs(UnmanagedType.Struct), Optional()] object FileName,
                         [MarshalAs(UnmanagedType.Struct), Optional()] object NoAutomaticRefresh,
                         [MarshalAs(UnmanagedType.Struct), Optional()] object ReadOnly,
@@ -113,7 +113,7 @@ namespace zenbeno {
         /// <param name="sToken">Property sToken as VARIANT</param> 
         [DispId(11)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void ReceiveEx(int DocumentId,
                         [MarshalAs(UnmanagedType.Struct)] object DocName,
                         [MarshalAs(UnmanagedType.Struct)] object Domain,
@@ -146,7 +146,7 @@ namespace zenbeno {
         /// DispId -4 is the standard DISPID_NEWENUM. The server returns an IEnumVARIANT, and the
         /// custom marshaler wraps it as a .NET IEnumerator, so foreach over the collection works.
         /// The new modifier hides IEnumerable.GetEnumerator so that calls bind to this marshaled
-        /// version. TypeLibFunc 1 marks the member as restricted, which hides it from type browsers
+        /// version. FRestricted marks the member as restricted, which hides it from type browsers
         /// but does not stop it from being called. The marshaler name must stay as one
         /// assembly-qualified string split across two literals. Breaking the split inside "Version"
         /// changes nothing, but any altered character makes marshaler lookup fail when the
@@ -155,7 +155,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -164,7 +164,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("2CCEEB2D-CA05-11D1-A554-0000C0EAEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IDpVBAColumn {
         /// <summary>
@@ -208,7 +208,7 @@ namespace zenbeno {
         /// <param name="Index">Property Index as LONG&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(11)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void SetHierarchy(int Index);
         
         /// <summary>
@@ -217,7 +217,7 @@ namespace zenbeno {
         /// <param name="Name">Property Name as BSTR&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(12)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void SetHierarchyName([MarshalAs(UnmanagedType.BStr)] string Name);
         
         /// <summary>
@@ -226,7 +226,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.BStr)]
         [DispId(15)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         string GetCustomSort();
 
         /// <summary>
@@ -235,7 +235,7 @@ namespace zenbeno {
         /// <param name="aCustomSort">Property CustomSort Text to be set in VBA Cube&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(16)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         int SetCustomSort([MarshalAs(UnmanagedType.Struct)] object aCustomSort);
         
         /// <summary>
@@ -244,7 +244,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.BStr)]
         [DispId(17)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         string GetHierarchyName();
     }
     
@@ -253,7 +253,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("2CCEEB2A-CA05-11D1-A554-0000C0EAEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IDpVBAColumns : System.Collections.IEnumerable {
         /// <summary>
@@ -292,7 +292,7 @@ namespace zenbeno {
         /// <param name="Value">Property Value as VARIANT&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(8)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         int SetColumnMapping([MarshalAs(UnmanagedType.Struct)] object Value);
         
         /// <summary>
@@ -306,7 +306,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -315,7 +315,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("2CCEEB24-CA05-11D1-A554-0000C0EAEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IDpVBACubes : System.Collections.IEnumerable {
         /// <summary>
@@ -334,7 +334,7 @@ namespace zenbeno {
         /// <param name="nNewValue">Property nNewValue as LONG&lt;br/&gt;&lt;para&gt;[in]</param>
         [DispId(3)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void SetNbCubes(int nNewValue);
         
         /// <summary>
@@ -346,7 +346,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -355,7 +355,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("2CCEEB21-CA05-11D1-A554-0000C0EAEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IDpVBAInterface {
         /// <summary>
@@ -370,7 +370,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.IDispatch)]
         [DispId(10)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         object Private(int longVal);
     }
     
@@ -383,7 +383,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("14562D84-F9EA-11D1-9B65-0000C02DECE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IListOfValues {
         /// <summary>
@@ -413,7 +413,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("7DC2DDAF-ADA7-4644-8853-0AF23D7EDAD5")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IMacros : System.Collections.IEnumerable {
         /// <summary>
@@ -435,7 +435,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -444,7 +444,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("5A8FFBD4-8028-11D1-8BFC-0000C0FDEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IObjects : System.Collections.IEnumerable {
         /// <summary>
@@ -465,7 +465,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -474,7 +474,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("EE4102DA-074E-11D2-A591-0000C0EAEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IPivot {
         /// <summary>
@@ -537,7 +537,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("886058E7-80FC-11D1-8BFC-0000C0FDEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [DefaultMember("_Name")]
     public interface IPredefinedCondition : System.Collections.IEnumerable {
@@ -549,7 +549,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
     
@@ -561,7 +561,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("886058E4-80FC-11D1-8BFC-0000C0FDEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IPredefinedConditions {
         /// <summary>
@@ -580,7 +580,7 @@ namespace zenbeno {
     /// </summary>
     [ComImport]
     [Guid("13319970-7512-11D0-8B8D-0000C0FDEBE3")]
-    [TypeLibType((short)4096)]
+    [TypeLibType(TypeLibTypeFlags.FDispatchable)]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IQueries : System.Collections.IEnumerable {
         /// <summary>
@@ -610,7 +610,7 @@ namespace zenbeno {
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, V" +
             "ersion=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         [DispId(-4)]
-        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc((short)1)]
+        [MethodImpl(MethodImplOptions.PreserveSig|MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted)]
         new System.Collections.IEnumerator GetEnumerator();
     }
 }

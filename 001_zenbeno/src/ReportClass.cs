@@ -24,10 +24,10 @@ namespace zenbeno
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(10)]
         public virtual extern void Delete();
         /// <summary>
-        /// TypeLibFunc 0x40 marks members hidden in the type library, so they are left out of
+        /// TypeLibFuncFlags.FHidden marks members hidden in the type library, so they are left out of
         /// browsers but still callable.
         /// </summary>
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x1b), TypeLibFunc((short) 0x40)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x1b), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern bool _ExportAsDhtml([In, MarshalAs(UnmanagedType.BStr)] string FileName, [In, Optional, MarshalAs(UnmanagedType.Struct)] object Graphs, [Optional, MarshalAs(UnmanagedType.Struct), In] object Borders, [MarshalAs(UnmanagedType.Struct), Optional, In] object Background, [Optional, MarshalAs(UnmanagedType.Struct), In] object Foreground, [Optional, MarshalAs(UnmanagedType.Struct), In] object Font, [In, Optional, MarshalAs(UnmanagedType.Struct)] object FreeForm, [Optional, MarshalAs(UnmanagedType.Struct), In] object Frames, [Optional, MarshalAs(UnmanagedType.Struct), In] object AutoRefreshTime, [Optional, MarshalAs(UnmanagedType.Struct), In] object HTMLLayout, [Optional, MarshalAs(UnmanagedType.Struct), In] object QueryString);
         [DispId(15), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void ApplyTemplate([In, Optional, MarshalAs(UnmanagedType.Struct)] object FileName, [MarshalAs(UnmanagedType.Struct), Optional, In] object StyleAndStructure);
@@ -49,36 +49,36 @@ namespace zenbeno
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(12)]
         public virtual extern bool ExportAsHtml([In, MarshalAs(UnmanagedType.BStr)] string FileName, [Optional, MarshalAs(UnmanagedType.Struct), In] object Graphs, [Optional, MarshalAs(UnmanagedType.Struct), In] object Borders, [Optional, MarshalAs(UnmanagedType.Struct), In] object Background, [Optional, MarshalAs(UnmanagedType.Struct), In] object Foreground, [Optional, MarshalAs(UnmanagedType.Struct), In] object Font, [MarshalAs(UnmanagedType.Struct), In, Optional] object FreeForm, [In, Optional, MarshalAs(UnmanagedType.Struct)] object Frames, [Optional, MarshalAs(UnmanagedType.Struct), In] object AutoRefreshTime, [In, Optional, MarshalAs(UnmanagedType.Struct)] object HTMLLayout);
-        [DispId(0x1d), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(0x1d), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object IVGetSectionMap();
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(30)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(30)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object IVGetHtmlPage([In] int nPage, [In, MarshalAs(UnmanagedType.BStr)] string callbackResource, [MarshalAs(UnmanagedType.BStr), In] string callbackHyperlink, [MarshalAs(UnmanagedType.BStr), In] string targetFrame);
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x1f)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x1f)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object IVGetResource([In, MarshalAs(UnmanagedType.BStr)] string szVirtualPath);
         [DispId(0x1a), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void ExportAsExcel([In, MarshalAs(UnmanagedType.BStr)] string FileName);
-        [DispId(0x13), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(0x13), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object GetPageMetafile([In] int PageNumber);
-        [TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x18)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x18)]
         [return: MarshalAs(UnmanagedType.Struct)]
         public virtual extern object GetPageBOMetafile([In] int PageNumber);
         /// <summary>
         /// All nine values are out parameters and are written by the COM call; the misspelled
         /// Portait name matches the type library and SetPageFormat.
         /// </summary>
-        [DispId(20), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(20), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern void GetPageFormat(out short PaperSize, out bool Portait, out short Scaling, out int PaperLength, out int PaperWidth, out int MarginLeft, out int MarginTop, out int MarginRight, out int MarginBottom);
         /// <summary>
         /// Takes the same nine values in the same order as GetPageFormat, so the output of one can
         /// be passed back to the other.
         /// </summary>
-        [DispId(0x15), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc((short) 0x40)]
+        [DispId(0x15), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void SetPageFormat([In] short PaperSize, [In] bool Portait, [In] short Scaling, [In] int PaperLength, [In] int PaperWidth, [In] int MarginLeft, [In] int MarginTop, [In] int MarginRight, [In] int MarginBottom);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x16), TypeLibFunc((short) 0x40)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(0x16), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string GetSectionsInfo();
         [DispId(13), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

@@ -4,10 +4,9 @@ namespace zenbeno
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// TypeLibType 2 marks the coclass as not creatable, so instances come from other objects of
-    /// the library and are never built with new.
+    /// Instances come from other objects of the library and are never built with new.
     /// </summary>
-    [Guid("0640B8AC-04EF-11D2-A58E-0000C0EAEBE3"), ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2), ComImport]
+    [Guid("0640B8AC-04EF-11D2-A58E-0000C0EAEBE3"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport]
     public class ReportStructureItemClass : IReportStructureItem, ReportStructureItem
     {
         [DispId(0x10004), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

@@ -8,7 +8,7 @@ namespace zenbeno
     /// Not creatable; get reports from the owning object and create new ones with Add or
     /// CreateQuickReport.
     /// </summary>
-    [ComImport, Guid("2AE0D395-5F2A-11D0-8B75-0000C0FDEBE3"), ClassInterface(ClassInterfaceType.None), TypeLibType((short) 2)]
+    [ComImport, Guid("2AE0D395-5F2A-11D0-8B75-0000C0FDEBE3"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class ReportsClass : IReports, Reports, IEnumerable
     {
         /// <summary>
@@ -20,7 +20,7 @@ namespace zenbeno
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(6)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Report Add();
-        [DispId(-4), TypeLibFunc(((short) 1)), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-4), TypeLibFunc(TypeLibFuncFlags.FRestricted), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalCookie="", MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
         /// <summary>

@@ -8,7 +8,7 @@ namespace zenbeno
     /// Results are keyed by the Class and Object name pair; Remove needs that same pair, and
     /// RemoveByIndex uses a position.
     /// </summary>
-    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("13319976-7512-11D0-8B8D-0000C0FDEBE3"), TypeLibType((short) 2)]
+    [ComImport, ClassInterface(ClassInterfaceType.None), Guid("13319976-7512-11D0-8B8D-0000C0FDEBE3"), TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class ResultsClass : IResults, Results, IEnumerable
     {
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -29,7 +29,7 @@ namespace zenbeno
         /// <summary>
         /// The custom marshaler adapts the COM IEnumVARIANT into an IEnumerator for foreach.
         /// </summary>
-        [DispId(-4), TypeLibFunc(((short) 1)), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(-4), TypeLibFunc(TypeLibFuncFlags.FRestricted), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalCookie="", MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
     }

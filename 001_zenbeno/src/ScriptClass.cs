@@ -4,10 +4,10 @@ namespace zenbeno
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// TypeLibType 0x12 marks the coclass hidden and not creatable, so scripts are obtained from
-    /// other library objects.
+    /// FHidden keeps the coclass out of type library browsers; scripts are obtained from other
+    /// library objects.
     /// </summary>
-    [ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType((short) 0x12), Guid("C77DECB1-6555-11D0-8B7A-0000C0FDEBE3")]
+    [ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate), Guid("C77DECB1-6555-11D0-8B7A-0000C0FDEBE3")]
     public class ScriptClass : IScript, Script
     {
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(4)]

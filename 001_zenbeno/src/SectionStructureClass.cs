@@ -7,7 +7,7 @@ namespace zenbeno
     /// Non-creatable coclass; section structures come from the report structure and from
     /// InsertSubSectionStructure.
     /// </summary>
-    [Guid("0640B8A6-04EF-11D2-A58E-0000C0EAEBE3"), ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType((short) 2)]
+    [Guid("0640B8A6-04EF-11D2-A58E-0000C0EAEBE3"), ClassInterface(ClassInterfaceType.None), ComImport, TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class SectionStructureClass : ISectionStructure, SectionStructure
     {
         [DispId(10), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]

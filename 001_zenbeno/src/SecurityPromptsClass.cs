@@ -6,14 +6,14 @@ namespace zenbeno
     /// <summary>
     /// Hidden, non-creatable coclass; instances come from the owning object.
     /// </summary>
-    [Guid("726D2F2B-9EE2-11D0-AF14-00A0C912DCDC"), ClassInterface(ClassInterfaceType.None), TypeLibType((short) 0x12), ComImport]
+    [Guid("726D2F2B-9EE2-11D0-AF14-00A0C912DCDC"), ClassInterface(ClassInterfaceType.None), TypeLibType(TypeLibTypeFlags.FHidden | TypeLibTypeFlags.FCanCreate), ComImport]
     public class SecurityPromptsClass : ISecurityPrompts, SecurityPrompts
     {
         /// <summary>
         /// Gives back prompt text as five BStr out strings; the bool result is the COM method's
         /// return value, and only the COM side states what it means.
         /// </summary>
-        [DispId(4), TypeLibFunc((short) 0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
+        [DispId(4), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern bool GetPrompt([In] int Index, [MarshalAs(UnmanagedType.BStr)] out string sTitle, [MarshalAs(UnmanagedType.BStr)] out string sUserName, [MarshalAs(UnmanagedType.BStr)] out string sUserPasswordVarName, [MarshalAs(UnmanagedType.BStr)] out string sDBName, [MarshalAs(UnmanagedType.BStr)] out string sDBPasswordVarName);
     }
 }

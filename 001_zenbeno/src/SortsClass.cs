@@ -8,7 +8,7 @@ namespace zenbeno
     /// Sorts are added by Class and Object names with a direction, but Remove takes an integer Item
     /// instead of the name pair.
     /// </summary>
-    [Guid("AD9F1E61-7AB5-11D0-AF14-00A0C912DCDC"), TypeLibType((short) 2), ComImport, ClassInterface(ClassInterfaceType.None)]
+    [Guid("AD9F1E61-7AB5-11D0-AF14-00A0C912DCDC"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport, ClassInterface(ClassInterfaceType.None)]
     public class SortsClass : ISorts, Sorts, IEnumerable
     {
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
@@ -26,7 +26,7 @@ namespace zenbeno
         [DispId(0), SpecialName, MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Sort get__Item([In] int Index);
-        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(((short) 1)), DispId(-4)]
+        [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), TypeLibFunc(TypeLibFuncFlags.FRestricted), DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalCookie="", MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
     }

@@ -7,7 +7,7 @@ namespace zenbeno
     /// <summary>
     /// Toolbar collection; the indexer takes a VARIANT and the enumerator is adapted for foreach.
     /// </summary>
-    [Guid("2AE0D391-5F2A-11D0-8B75-0000C0FDEBE3"), TypeLibType((short) 2), ComImport, ClassInterface(ClassInterfaceType.None)]
+    [Guid("2AE0D391-5F2A-11D0-8B75-0000C0FDEBE3"), TypeLibType(TypeLibTypeFlags.FCanCreate), ComImport, ClassInterface(ClassInterfaceType.None)]
     public class ToolbarsClass : IToolbars, Toolbars, IEnumerable
     {
         /// <summary>
@@ -16,7 +16,7 @@ namespace zenbeno
         [DispId(0), SpecialName, MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Toolbar get__Item([MarshalAs(UnmanagedType.Struct), In] object Index);
-        [TypeLibFunc(((short) 1)), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-4)]
+        [TypeLibFunc(TypeLibFuncFlags.FRestricted), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-4)]
         [return: MarshalAs(UnmanagedType.CustomMarshaler, MarshalCookie="", MarshalType="System.Runtime.InteropServices.CustomMarshalers.EnumeratorToEnumVariantMarshaler, CustomMarshalers, Version=2.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")]
         public virtual extern IEnumerator GetEnumerator();
     }
