@@ -31,10 +31,7 @@ namespace zenbeno
             // This GUID identifies the event interface whose connection point is requested from
             // the container. The same connection point is shared by every event kind this class
             // exposes.
-            Guid guid = new Guid(new byte[] { 
-                0xf4, 0x6f, 0xad, 0xa2, 0x66, 0x57, 0xd0, 0x11, 0xaf, 0x14, 0, 160, 0xc9, 0x12, 220, 
-                220
-             });
+            Guid guid = typeof(IApplicationEvents).GUID;
             // If the container has no connection point for this interface, the failing HRESULT
             // surfaces as an exception, and m_ConnectionPoint stays null.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out point);

@@ -16,25 +16,7 @@ namespace zenbeno
 		private void Init()
 		{
 			IConnectionPoint connectionPoint = null;
-			Guid riid = new Guid(new byte[]
-			{
-				245,
-				111,
-				173,
-				162,
-				102,
-				87,
-				208,
-				17,
-				175,
-				20,
-				0,
-				160,
-				201,
-				18,
-				220,
-				220
-			});
+			Guid riid = typeof(IDocumentEvents).GUID;
 			this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out connectionPoint);
 			this.m_ConnectionPoint = connectionPoint;
 			this.m_aEventSinkHelpers = new ArrayList();
