@@ -442,10 +442,6 @@ Module Module1
 
     Public Sub Export_WebI_Doc(ByRef ds As DataSet)
 
-
-        Dim is_cms_online As Boolean
-        is_cms_online = False
-
         Dim oApp As CrystalEnterpriseLib.EnterpriseSession
         Dim oSessionMgr As New CrystalEnterpriseLib.SessionMgr
 
@@ -476,15 +472,14 @@ Module Module1
         Dim Doc_ID As String
         Dim Folder_ID As String
         Dim Folder_name As String
-        Dim Folder_Text As String
         Dim Document_Name As String
         Dim File_Name As String
         Dim Doc_File_Name As String
         Dim objects_row As DataRow
         Dim Doc_Path As String = System.Windows.Forms.Application.StartupPath & "\"
         Dim Doc_Root_Path As String = BOXIAna.rootdirectory
-        Dim Worksheet As Object
-        Dim Excel As Object
+        Dim Objects_File As Object
+        Dim WshShell As Object
         Dim FSO As Object
         Dim obj_str_line As String
 
@@ -492,9 +487,7 @@ Module Module1
         Dim Num_DP As Integer
         Dim k As Integer
 
-        Dim tmp_val As String
-
-        Excel = CreateObject("wscript.shell")
+        WshShell = CreateObject("wscript.shell")
         FSO = CreateObject("Scripting.FileSystemObject")
 
         ' Search throught the node to find the repactive document ID
@@ -514,7 +507,6 @@ Module Module1
                     Document_Name = Child_Node.Text
 
                     Folder_name = Right(Child_Node.Parent.FullPath, Len(Child_Node.Parent.FullPath) - InStr(Child_Node.Parent.FullPath, "\"))
-                    Folder_Text = Child_Node.Parent.Text
 
                     Update_Log("Info", "Export Document " & Folder_name & "\" & Document_Name & "'s parameters")
 
@@ -533,14 +525,13 @@ Module Module1
 
                     Dim boInfoObj As InfoObjects
 
-                    Dim PKG_NAME As String
+                    Dim DP_Total As String
 
                     'gets the document based on the CUID
                     boInfoObj = oInfoStore.Query("SELECT Top 1 * FROM CI_INFOOBJECTS WHERE SI_CUID='" & Doc_ID & "'")
 
-                    PKG_NAME = (boInfoObj.Item(1).Properties.Item("SI_UNIVERSE").Properties.Item("SI_TOTAL")).Value
-                    Num_DP = PKG_NAME
-                    tmp_val = ""
+                    DP_Total = (boInfoObj.Item(1).Properties.Item("SI_UNIVERSE").Properties.Item("SI_TOTAL")).Value
+                    Num_DP = DP_Total
 
                     Dim i As Integer
 
@@ -587,17 +578,17 @@ Module Module1
 
                         Try
 
-                            Worksheet = Nothing
+                            Objects_File = Nothing
                             FileCopy(Doc_Root_Path + Doc_File_Name + File_Name, Doc_Path & "TempObjects")
-                            Worksheet = FSO.OpenTextFile(Doc_Path & "TempObjects", 1)
+                            Objects_File = FSO.OpenTextFile(Doc_Path & "TempObjects", 1)
 
                             Dim last_obj As String
 
                             last_obj = ""
 
-                            While Not Worksheet.AtEndOfStream
+                            While Not Objects_File.AtEndOfStream
 
-                                obj_str_line = Worksheet.ReadLine
+                                obj_str_line = Objects_File.ReadLine
 
                                 If InStr(obj_str_line, "<Name>", CompareMethod.Text) > 0 Then
 
@@ -624,10 +615,10 @@ Module Module1
                                 End If
                             End While
 
-                            Worksheet.Close()
+                            Objects_File.Close()
 
                         Catch
-                            If Worksheet IsNot Nothing Then Worksheet.Close()
+                            If Objects_File IsNot Nothing Then Objects_File.Close()
                             Update_Log("Error", "Cannot extract data from " & Doc_Root_Path & Doc_File_Name & File_Name & "file")
 
                         End Try
@@ -797,7 +788,6 @@ Module Module1
         Dim source_text As String
 
         Dim total_count As Integer, lines_count As Integer
-        Dim total_count_provider As Integer
         Dim cmd As String
         Dim row_values As List(Of String)
 
@@ -1120,7 +1110,7 @@ Module Module1
 
         Dim oInfoObjects As CrystalInfoStoreLib.InfoObjects
 
-        Dim actionString As String
+        Dim description As String
         Dim i As Integer, k As Integer, m As Integer
 
         Update_Log("Info", "Start Summary Export")
@@ -1131,12 +1121,6 @@ Module Module1
 
         ' LIST EXPORT
         If BOXIAna.TreeView.Nodes(0).Nodes(0).Checked = True Then
-
-            Dim qrysus As Integer
-            Dim qgsus As Integer
-
-            qrysus = 0
-            qgsus = 0
 
             Update_Log("Info", "Query SYSTEMOBJECTS table for users and groups")
             BOXIAna.ProgressTask.Maximum = 10
@@ -1161,8 +1145,6 @@ Module Module1
                     objects_row("SI_UPDATE_TS") = oInfoObjects.Item(k).Properties.Item("SI_UPDATE_TS").Value
 
                     If oInfoObjects.Item(k).Kind = "User" Then
-                        qrysus = qrysus + 1
-
                         ' Export Specific User properties
                         ' FULL NAME AND E-MAIL ARE READ SEPARATELY, SOME LICENCE KEYS DON'T SUPPORT THEM
                         Try
@@ -1183,9 +1165,6 @@ Module Module1
                         objects_row("SI_FORCE_PASSWORD_CHANGE") = oInfoObjects.Item(k).Properties.Item("SI_FORCE_PASSWORD_CHANGE").Value
                         objects_row("SI_PASSWORDEXPIRE") = oInfoObjects.Item(k).Properties.Item("SI_PASSWORDEXPIRE").Value
                         objects_row("SI_NAMEDUSER") = oInfoObjects.Item(k).Properties.Item("SI_NAMEDUSER").Value
-
-                    Else
-                        qgsus = qgsus + 1
 
                     End If
 
@@ -1249,7 +1228,6 @@ Module Module1
             BOXIAna.ProgressTask.Maximum = oInfoObjects.Count
 
             Dim oSIS As SecurityInfo
-            Dim oObjectPrincipals As ObjectPrincipals
             Dim RightString As String
 
             For i = 1 To oInfoObjects.Count
@@ -1271,9 +1249,9 @@ Module Module1
                 End If
 
                 Try
-                    actionString = oInfoObjects.Item(i).Properties.Item("SI_DESCRIPTION").Value
+                    description = oInfoObjects.Item(i).Properties.Item("SI_DESCRIPTION").Value
                 Catch
-                    actionString = ""
+                    description = ""
                 End Try
 
                 objects_row = ds.Tables("CMS_REP_SEC_OBJECTS").NewRow
@@ -1293,7 +1271,7 @@ Module Module1
                 objects_row("SI_PARENT_CUID") = oInfoObjects.Item(i).ParentCUID
                 objects_row("SI_OWNER_ID") = oInfoObjects.Item(i).Properties.Item("SI_OWNERID").Value
 
-                objects_row("SI_DESCRIPTION") = actionString
+                objects_row("SI_DESCRIPTION") = description
 
                 ' Add the new row to the Objects data table.
                 ds.Tables("CMS_REP_SEC_OBJECTS").Rows.Add(objects_row)
@@ -1323,8 +1301,6 @@ Module Module1
 
                 If BOXIAna.TreeView.Nodes(0).Nodes(2).Nodes(0).Checked = True Then
                     oSIS = oInfoObjects.Item(i).SecurityInfo
-
-                    oObjectPrincipals = oSIS.ObjectPrincipals
 
                     For m = 1 To oSIS.ObjectPrincipals.Count
                         RightString = "Unknown"
@@ -1378,7 +1354,6 @@ Module Module1
             BOXIAna.ProgressTask.Maximum = oInfoObjects.Count
 
             Dim oSIS As SecurityInfo
-            Dim oObjectPrincipals As ObjectPrincipals
             Dim RightString As String
 
             For i = 1 To oInfoObjects.Count
@@ -1411,9 +1386,9 @@ Module Module1
 
 
                 Try
-                    actionString = oInfoObjects.Item(i).Properties.Item("SI_DESCRIPTION").Value
+                    description = oInfoObjects.Item(i).Properties.Item("SI_DESCRIPTION").Value
                 Catch
-                    actionString = ""
+                    description = ""
                 End Try
 
                 objects_row = ds.Tables("CMS_REP_SEC_OBJECTS").NewRow
@@ -1433,7 +1408,7 @@ Module Module1
                 objects_row("SI_PARENT_FOLDER") = oInfoObjects.Item(i).Properties.Item("SI_PARENT_FOLDER").Value
                 objects_row("SI_PARENT_CUID") = oInfoObjects.Item(i).ParentCUID
                 objects_row("SI_OWNER_ID") = oInfoObjects.Item(i).Properties.Item("SI_OWNERID").Value
-                objects_row("SI_DESCRIPTION") = actionString
+                objects_row("SI_DESCRIPTION") = description
 
                 ' Add the new row to the Objects data table.
                 ds.Tables("CMS_REP_SEC_OBJECTS").Rows.Add(objects_row)
@@ -1466,7 +1441,6 @@ Module Module1
 
                 If BOXIAna.TreeView.Nodes(0).Nodes(1).Nodes(0).Checked = True Then
                     oSIS = oInfoObjects.Item(i).SecurityInfo
-                    oObjectPrincipals = oSIS.ObjectPrincipals
                     For m = 1 To oSIS.ObjectPrincipals.Count
 
                         RightString = "Unknown"
@@ -1521,8 +1495,6 @@ Module Module1
 
 
             Dim oInfoSIS As SchedulingInfo
-            Dim FullId As String
-            Dim tmpText As String
 
             For i = 1 To oInfoObjects.Count
 
@@ -1530,10 +1502,6 @@ Module Module1
 
                 'get scheduling info
                 oInfoSIS = oInfoObjects.Item(i).SchedulingInfo
-
-                tmpText = oInfoObjects.Item(i).Properties.Item("SI_KIND").Value
-
-                FullId = ""
 
                 objects_row = ds.Tables("CMS_REP_SEC_INSTANCES").NewRow
 
@@ -1570,8 +1538,6 @@ Module Module1
 
     ' Desktop Intelligence export
     Public Sub Export_DeskI_Doc2(ByRef ds As DataSet)
-        Dim is_cms_online As Boolean
-        is_cms_online = False
 
         Try
             Dim ObjDeskI As New zenbeno.Application
@@ -1597,7 +1563,6 @@ Module Module1
         Catch ex As Exception
             Update_Log("Error", "An Error Occured:  " & ex.ToString)
             Update_Log("Error", "DeskI cannot start or connect to the CMS")
-            is_cms_online = True
         End Try
     End Sub
 
@@ -1610,7 +1575,6 @@ Module Module1
         Dim ID As String
         Dim Folder_ID As String
         Dim Folder_name As String
-        Dim Folder_Text As String
         Dim Document_Name As String
         Dim objects_row As DataRow
 
@@ -1618,8 +1582,7 @@ Module Module1
 
         Dim TempDoc As String
 
-        Dim tmp_dp_name As String
-        Dim tmp_dp_well As Boolean
+        Dim operator_text As String
 
         Dim j, k, m As Integer
         objDocs = ObjDeskI.Documents
@@ -1643,7 +1606,6 @@ Module Module1
 
                     Folder_name = Right(Child_Node.Parent.FullPath, Len(Child_Node.Parent.FullPath) - InStr(Child_Node.Parent.FullPath, "\"))
                     Folder_name = Replace(Folder_name, "\", "/")
-                    Folder_Text = Child_Node.Parent.Text
 
                     If Len(ID) < 1 Then Update_Log("Error", "Doc ID missing " & Folder_name & "/" & Document_Name)
 
@@ -1700,15 +1662,12 @@ Module Module1
                                 objects_row("DPTYPE") = oDoc.DataProviders.Item(j).GetType
                                 objects_row("DPNAME") = oDoc.DataProviders.Item(j).Name
 
-                                tmp_dp_well = False
-
                                 Try
                                     objects_row("UNIVERSENAME") = oDoc.DataProviders.Item(j).Universe.LongName
                                     objects_row("UNIVERSECUID") = oDoc.DataProviders.Item(j).Universe.UniverseID
                                 Catch ex As System.Exception
                                     objects_row("UNIVERSENAME") = "Cannot Find Universe Name"
                                     objects_row("UNIVERSECUID") = "Cannot Find Universe CUID"
-                                    tmp_dp_well = True
                                 End Try
 
                                 ds.Tables("CMS_REP_DOC_DATAPROVIDERS").Rows.Add(objects_row)
@@ -1724,18 +1683,18 @@ Module Module1
                                             Update_Log("Info", "Export " & Document_Name & "\" & oDoc.DataProviders.Item(j).Name & "\" & oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).Object & " (Condition)")
 
                                             If oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandCount = 0 Then
-                                                tmp_dp_name = "Pre-defined condition"
+                                                operator_text = "Pre-defined condition"
                                             Else
                                                 If Not (oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandType(1) = "") Then
-                                                    tmp_dp_name = "Operand1 is a " & oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandType(1)
+                                                    operator_text = "Operand1 is a " & oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandType(1)
                                                 Else
-                                                    tmp_dp_name = "Operand1 is an object or sub-query"
+                                                    operator_text = "Operand1 is an object or sub-query"
                                                 End If
                                                 If oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandCount = 2 Then
                                                     If Not (oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandType(2) = "") Then
-                                                        tmp_dp_name = tmp_dp_name & "; Operand 2 is a " & oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandType(2)
+                                                        operator_text = operator_text & "; Operand 2 is a " & oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).OperandType(2)
                                                     Else
-                                                        tmp_dp_name = tmp_dp_name & "; Operand2 is an object or sub-query"
+                                                        operator_text = operator_text & "; Operand2 is an object or sub-query"
                                                     End If
 
                                                 End If
@@ -1748,7 +1707,7 @@ Module Module1
                                             objects_row("UNICUID") = oDoc.DataProviders.Item(j).Universe.CUID
                                             objects_row("OBJECTNAME") = oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).Object
                                             objects_row("CLASSNAME") = oDoc.DataProviders.Item(j).Queries.Item(k).Conditions.Item(m).Class
-                                            objects_row("OPERATOR") = tmp_dp_name
+                                            objects_row("OPERATOR") = operator_text
                                             objects_row("OBJECT_NAME") = oDoc.DataProviders.Item(j).Queries.Item(k).Name
 
                                             ds.Tables("CMS_REP_DOC_OBJECTS").Rows.Add(objects_row)
@@ -1812,9 +1771,6 @@ Module Module1
 
     ' Designer export
     Public Sub Export_Universes2(ByRef ds As DataSet)
-
-        Dim is_cms_online As Boolean
-        is_cms_online = False
 
         Try
             ds.Tables.Add("CMS_REP_UNI_CLASSES")
@@ -1932,7 +1888,6 @@ Module Module1
         Catch ex As Exception
             Update_Log("Error", "An Error Occured:  " & ex.ToString)
             Update_Log("Error", "Designer cannot start or connect to the CMS")
-            is_cms_online = True
         End Try
     End Sub
 
@@ -1946,7 +1901,6 @@ Module Module1
         Dim Folder_name As String
         Dim Folder_cuid As String
         Dim objects_row As DataRow
-        Dim qrysrc As String
         Dim objUniverse As Designer.Universe
         Dim i, n As Integer
 
@@ -1963,7 +1917,6 @@ Module Module1
 
                     Try
                         Document_Name = Left(Child_Node.Text, Len(Child_Node.Text) - 4)
-                        qrysrc = Child_Node.ToolTipText
                         Folder_name = Child_Node.Parent.Text
                         Folder_cuid = Child_Node.Parent.ToolTipText
 
