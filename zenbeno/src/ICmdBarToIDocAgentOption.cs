@@ -7,8 +7,8 @@ namespace zenbeno
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// InterfaceIsIDispatch is dispatch-only, so every call is made through IDispatch by DispId rather
-    /// than by vtable slot. Member order here has no effect, but each DispId must match the type
+    /// InterfaceIsIDispatch makes it dispatch-only: every call goes through IDispatch by DispId,
+    /// not by vtable slot. Member order here has no effect, but each DispId must match the type
     /// library exactly or the call reaches the wrong member or fails at run time.
     /// </summary>
     [ComImport]
@@ -201,8 +201,8 @@ namespace zenbeno
     }
 
     /// <summary>
-    /// FHidden is added to FDispatchable. The interface still
-    /// works, but browsers of the type library do not list it.
+    /// FHidden is added to FDispatchable. The interface still works, but browsers of the type
+    /// library do not list it.
     /// DefaultMember names "Item", but this interface declares only Execute. Default-member syntax
     /// from late-bound callers therefore resolves against the COM object itself, not anything
     /// declared here.
@@ -215,8 +215,8 @@ namespace zenbeno
     public interface ICommand
     {
         /// <summary>
-        /// FHidden marks the member hidden. This changes only how the member is listed, not
-        /// how it is called.
+        /// FHidden marks the member hidden. This changes only how the member is listed, not how it
+        /// is called.
         /// Execute takes no arguments and returns nothing. Any COM failure HRESULT comes back as an
         /// exception at the call site.
         /// </summary>
